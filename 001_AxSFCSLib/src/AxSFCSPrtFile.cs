@@ -10,7 +10,7 @@ namespace AxSFCSLib
 	/// </summary>
     [ClsidAttribute("{68789a01-2565-4306-9bdd-203493d6d57c}")]
 	[DesignTimeVisible(true)]
-	public class AxSFCSPrtFile : System.Windows.Forms.AxHost
+	public partial class AxSFCSPrtFile : System.Windows.Forms.AxHost
 	{
         /// <summary>
         /// Null until AttachInterfaces succeeds. Each method below throws

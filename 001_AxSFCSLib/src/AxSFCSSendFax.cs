@@ -10,7 +10,7 @@ namespace AxSFCSLib
 	/// </summary>
     [ClsidAttribute("{d073e414-9992-4c02-9c5b-bf771408804c}")]
 	[DesignTimeVisible(true)]
-	public class AxSFCSSendFax : System.Windows.Forms.AxHost
+	public partial class AxSFCSSendFax : System.Windows.Forms.AxHost
 	{
         /// <summary>
         /// Null until AttachInterfaces obtains the control's interface. Every public method checks

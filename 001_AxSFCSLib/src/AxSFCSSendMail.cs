@@ -10,7 +10,7 @@ namespace AxSFCSLib
 	/// </summary>
     [ClsidAttribute("{f19c3906-e2e7-4e89-91bf-2909f8503f3b}")]
 	[DesignTimeVisible(true)]
-	public class AxSFCSSendMail : System.Windows.Forms.AxHost
+	public partial class AxSFCSSendMail : System.Windows.Forms.AxHost
 	{
         /// <summary>
         /// Null until AttachInterfaces succeeds. Every method below throws

@@ -10,7 +10,7 @@ namespace AxSFWDOCLib
 	/// </summary>
 	[System.Windows.Forms.AxHost.ClsidAttribute("{116df9b1-7209-47ca-88d4-4ecbf29fd1aa}")]
 	[DesignTimeVisible(true)]
-	public class AxSfwDoc : AxHost
+	public partial class AxSfwDoc : AxHost
 	{
 		/// <summary>
 		/// Set only by AttachInterfaces. It stays null until the control's handle exists, or if the

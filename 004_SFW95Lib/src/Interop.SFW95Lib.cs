@@ -177,6 +177,46 @@ namespace SFW95Lib
         [DispIdAttribute(-552)]
         [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void AboutBox();
+        
+        // Read-only properties of the entry last read by LogReadEx or QueReadEx.
+        
+        [DispIdAttribute(1)]
+        public virtual extern short LogType { [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [DispIdAttribute(1)] get; }
+        
+        [DispIdAttribute(2)]
+        public virtual extern short LogResult { [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [DispIdAttribute(2)] get; }
+        
+        [DispIdAttribute(3)]
+        public virtual extern string LogDateTime { [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [DispIdAttribute(3)] [return: MarshalAs(UnmanagedType.BStr)] get; }
+        
+        [DispIdAttribute(4)]
+        public virtual extern string LogSendName { [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [DispIdAttribute(4)] [return: MarshalAs(UnmanagedType.BStr)] get; }
+        
+        [DispIdAttribute(5)]
+        public virtual extern string LogTelNumber { [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [DispIdAttribute(5)] [return: MarshalAs(UnmanagedType.BStr)] get; }
+        
+        [DispIdAttribute(6)]
+        public virtual extern string LogFileName { [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [DispIdAttribute(6)] [return: MarshalAs(UnmanagedType.BStr)] get; }
+        
+        [DispIdAttribute(7)]
+        public virtual extern string QueDateTime { [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [DispIdAttribute(7)] [return: MarshalAs(UnmanagedType.BStr)] get; }
+        
+        [DispIdAttribute(8)]
+        public virtual extern string QueSendName { [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [DispIdAttribute(8)] [return: MarshalAs(UnmanagedType.BStr)] get; }
+        
+        [DispIdAttribute(9)]
+        public virtual extern string QueTelNumber { [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [DispIdAttribute(9)] [return: MarshalAs(UnmanagedType.BStr)] get; }
+        
+        [DispIdAttribute(10)]
+        public virtual extern string QueFileName { [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [DispIdAttribute(10)] [return: MarshalAs(UnmanagedType.BStr)] get; }
+        
+        // _DSFW95Events_Event
+        
+        public virtual extern event _DSFW95Events_QueRenewalEventHandler QueRenewal;
+        
+        public virtual extern event _DSFW95Events_LogRenewalEventHandler LogRenewal;
+        
+        public virtual extern event _DSFW95Events_EndConnectionEventHandler EndConnection;
     }
     
     /// <summary>

@@ -1,0 +1,26 @@
+using AxComponents;
+
+namespace AxSFCSLib
+{
+	/// <summary>
+	/// Where there is no COM, the control is made from the component class in the program's folder
+	/// that carries its CLSID (see AxComponentStart); on Windows AxHost makes it as usual.
+	/// </summary>
+	public partial class AxSFCSSendFax
+	{
+		protected override void CreateHandle()
+		{
+			if (!AxComponentStart.OffWindows)
+			{
+				base.CreateHandle();
+				return;
+			}
+			if (ocx == null)
+			{
+				ocx = (SFCSLib._DSFCSSendFax)AxComponentStart.Create(GetType());
+				eventMulticaster = new AxSFCSSendFaxEventMulticaster(this);
+				AxComponentStart.Advise(ocx, eventMulticaster, typeof(SFCSLib._DSFCSSendFaxEvents));
+			}
+		}
+	}
+}

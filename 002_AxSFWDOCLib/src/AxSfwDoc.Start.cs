@@ -1,0 +1,27 @@
+using AxComponents;
+
+namespace AxSFWDOCLib
+{
+	/// <summary>
+	/// Where there is no COM, the control is made from the component class in the program's folder
+	/// that carries its CLSID (see AxComponentStart); on Windows AxHost makes it as usual.
+	/// </summary>
+	public partial class AxSfwDoc
+	{
+		protected override void CreateHandle()
+		{
+			if (!AxComponentStart.OffWindows)
+			{
+				base.CreateHandle();
+				return;
+			}
+			if (this.ocx != null)
+			{
+				return;
+			}
+			this.ocx = (SFWDOCLib._DSfwDoc)AxComponentStart.Create(this.GetType());
+			this.eventMulticaster = new AxSfwDocEventMulticaster(this);
+			AxComponentStart.Advise(this.ocx, this.eventMulticaster, typeof(SFWDOCLib._DSfwDocEvents));
+		}
+	}
+}

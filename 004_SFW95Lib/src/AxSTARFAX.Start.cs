@@ -1,0 +1,27 @@
+using AxComponents;
+
+namespace AxSFW95Lib
+{
+	/// <summary>
+	/// Where there is no COM, the control is made from the component class in the program's folder
+	/// that carries its CLSID (see AxComponentStart); on Windows AxHost makes it as usual.
+	/// </summary>
+	public partial class AxSTARFAX
+	{
+		protected override void CreateHandle()
+		{
+			if (!AxComponentStart.OffWindows)
+			{
+				base.CreateHandle();
+				return;
+			}
+			if (this.ocx != null)
+			{
+				return;
+			}
+			this.ocx = (SFW95Lib._DSFW95)AxComponentStart.Create(this.GetType());
+			this.eventMulticaster = new AxSTARFAXEventMulticaster(this);
+			AxComponentStart.Advise(this.ocx, this.eventMulticaster, typeof(SFW95Lib._DSFW95Events));
+		}
+	}
+}
