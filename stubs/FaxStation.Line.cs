@@ -34,10 +34,7 @@ namespace StandIns
                 }
                 catch (IOException)
                 {
-                    if (DateTime.UtcNow - File.GetLastWriteTimeUtc(path) > TimeSpan.FromSeconds(5))
-                    {
-                        File.Delete(path);
-                    }
+                    if (DateTime.UtcNow - File.GetLastWriteTimeUtc(path) > TimeSpan.FromSeconds(5)) File.Delete(path);
                     Thread.Sleep(10);
                 }
             }
@@ -62,10 +59,7 @@ namespace StandIns
             List<string[]> list = new List<string[]>();
             foreach (string line in text.Split('\n'))
             {
-                if (line.Length > 0)
-                {
-                    list.Add(line.Split('\t'));
-                }
+                if (line.Length > 0) list.Add(line.Split('\t'));
             }
             return list;
         }
@@ -111,17 +105,11 @@ namespace StandIns
         private static void LineStep()
         {
             long[] state = ReadState();
-            if (state[0] == MSG_NOMONITOR)
-            {
-                return;
-            }
+            if (state[0] == MSG_NOMONITOR) return;
             List<string[]> queue = ReadList(QueueFile);
             if (state[2] != 0)
             {
-                if (DateTime.Now.Ticks - state[3] < TimeSpan.TicksPerSecond)
-                {
-                    return;
-                }
+                if (DateTime.Now.Ticks - state[3] < TimeSpan.TicksPerSecond) return;
                 int i = queue.FindIndex(f => f[0] == state[2].ToString());
                 if (i >= 0)
                 {

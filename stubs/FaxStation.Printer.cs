@@ -21,14 +21,8 @@ namespace StandIns
         public short SetupPrinter(string FileName, string DocName)
         {
             string file = Native(FileName);
-            if (file.Length == 0)
-            {
-                return SFWER_PARAMETER;
-            }
-            if (!Directory.Exists(Path.GetDirectoryName(Path.GetFullPath(file))))
-            {
-                return SFWER_WRITEFAIL;
-            }
+            if (file.Length == 0) return SFWER_PARAMETER;
+            if (!Directory.Exists(Path.GetDirectoryName(Path.GetFullPath(file)))) return SFWER_WRITEFAIL;
             printFile = file;
             Environment.SetEnvironmentVariable(PrintVariable, file);
             return SFWER_SUCCESS;
@@ -37,10 +31,7 @@ namespace StandIns
         /// <summary>Finishes the print job: non-zero while nothing has been printed since SetupPrinter.</summary>
         public short TerminatePrinter()
         {
-            if (printFile == null || !File.Exists(printFile))
-            {
-                return SFWER_NODATA;
-            }
+            if (printFile == null || !File.Exists(printFile)) return SFWER_NODATA;
             string[] record = File.ReadAllLines(printFile, Encoding.UTF8);
             bool picture = false;
             using (Bitmap page = new Bitmap(PageWidth, PageHeight))
@@ -55,10 +46,7 @@ namespace StandIns
                     }
                 }
                 // One TIFF page (PackBits): black and white, or full colour where an image was printed.
-                if (!DocumentImages.Write(new List<Bitmap> { page }, printFile, 2, 5, picture ? 5 : 1, 0))
-                {
-                    return SFWER_WRITEFAIL;
-                }
+                if (!DocumentImages.Write(new List<Bitmap> { page }, printFile, 2, 5, picture ? 5 : 1, 0)) return SFWER_WRITEFAIL;
             }
             printFile = null;
             Environment.SetEnvironmentVariable(PrintVariable, null);

@@ -47,10 +47,7 @@ namespace StandIns
             return Locked(() =>
             {
                 long[] state = ReadState();
-                if (state[0] != MSG_NOMONITOR)
-                {
-                    return SFWER_ALREADY_EXEC;
-                }
+                if (state[0] != MSG_NOMONITOR) return SFWER_ALREADY_EXEC;
                 state[0] = MSG_WAIT;
                 WriteState(state);
                 return SFWER_SUCCESS;
@@ -63,10 +60,7 @@ namespace StandIns
             return Locked(() =>
             {
                 long[] state = ReadState();
-                if (state[0] == MSG_NOMONITOR)
-                {
-                    return SFWER_NOMONITOR;
-                }
+                if (state[0] == MSG_NOMONITOR) return SFWER_NOMONITOR;
                 state[0] = MSG_NOMONITOR;
                 state[2] = 0;
                 WriteState(state);
@@ -85,14 +79,8 @@ namespace StandIns
             return Locked(() =>
             {
                 long[] state = ReadState();
-                if (state[0] == MSG_NOMONITOR)
-                {
-                    return SFWER_NOMONITOR;
-                }
-                if (state[2] == 0)
-                {
-                    return SFWER_NODATA;
-                }
+                if (state[0] == MSG_NOMONITOR) return SFWER_NOMONITOR;
+                if (state[2] == 0) return SFWER_NODATA;
                 List<string[]> queue = ReadList(QueueFile);
                 int i = queue.FindIndex(f => f[0] == state[2].ToString());
                 if (i >= 0)
@@ -122,22 +110,13 @@ namespace StandIns
             {
                 return SFWER_PARAMETER;
             }
-            if (!File.Exists(file))
-            {
-                return SFWER_TXCOPYSRC;
-            }
+            if (!File.Exists(file)) return SFWER_TXCOPYSRC;
             string[] link = File.ReadAllText(file).StartsWith(DocumentImages.LinkHeader) ? File.ReadAllLines(file) : new string[1];
-            if (link.Length == 2 || link.Length > 3)
-            {
-                return SFWER_TXCOPYLNK;
-            }
+            if (link.Length == 2 || link.Length > 3) return SFWER_TXCOPYLNK;
             for (int i = 1; i < link.Length; i++)
             {
                 link[i] = Native(link[i]);
-                if (!File.Exists(link[i]))
-                {
-                    return i == 1 ? SFWER_TXCOPYLNKCVR : SFWER_TXCOPYLNKDOC;
-                }
+                if (!File.Exists(link[i])) return i == 1 ? SFWER_TXCOPYLNKCVR : SFWER_TXCOPYLNKDOC;
             }
             return Locked(() =>
             {
@@ -151,10 +130,7 @@ namespace StandIns
                     {
                         File.Copy(link[i], link[i] = Path.Combine(spool, id + "_" + i + "_" + Path.GetFileName(link[i])), true);
                     }
-                    if (link.Length > 1)
-                    {
-                        File.WriteAllLines(spooled, link);
-                    }
+                    if (link.Length > 1) File.WriteAllLines(spooled, link);
                 }
                 catch (IOException)
                 {
@@ -240,18 +216,12 @@ namespace StandIns
         private static void OnTick(object component)
         {
             FaxStation station = ((WeakReference)component).Target as FaxStation;
-            if (station != null)
-            {
-                station.Tick();
-            }
+            if (station != null) station.Tick();
         }
 
         private void Tick()
         {
-            if (!Monitor.TryEnter(gate))
-            {
-                return;
-            }
+            if (!Monitor.TryEnter(gate)) return;
             try
             {
                 string queue = null;
@@ -301,20 +271,11 @@ namespace StandIns
             {
                 foreach (_DSFW95Events sink in targets)
                 {
-                    if (watching)
-                    {
-                        call(sink);
-                    }
+                    if (watching) call(sink);
                 }
             };
-            if (context != null)
-            {
-                context.Post(deliver, null);
-            }
-            else
-            {
-                deliver(null);
-            }
+            if (context != null) context.Post(deliver, null);
+            else deliver(null);
         }
 
         private static string[] Entry(string name, short index)
@@ -330,16 +291,10 @@ namespace StandIns
             {
                 List<string[]> list = ReadList(name);
                 int i = list.FindIndex(f => f[0] == id.ToString());
-                if (i < 0)
-                {
-                    return SFWER_NODATA;
-                }
+                if (i < 0) return SFWER_NODATA;
                 if (name == QueueFile)
                 {
-                    if (ReadState()[2] == id)
-                    {
-                        return SFWER_USED;
-                    }
+                    if (ReadState()[2] == id) return SFWER_USED;
                     File.Delete(list[i][4]);
                 }
                 list.RemoveAt(i);
