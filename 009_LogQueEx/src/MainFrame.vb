@@ -152,6 +152,7 @@ Public Class MainFrame
 
         Call InitLogColHeader()
         LogList.UseWaitCursor = True
+        ToolStripStatusLabel1.Text = "ログ件数:0"
 
         ' A VB Collection is 1-based, so the loop runs from 1 to Count.
         For Cnt2 = 1 To List2.Count
