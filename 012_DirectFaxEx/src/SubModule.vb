@@ -18,7 +18,7 @@ Module SubModule
         Do
             ia = InStr(strWork, " ")
             If ia > 0 Then
-                lLone = Left(strWork, ia)
+                lLone = Left(strWork, ia - 1)
             Else
                 lLone = strWork        ' 最後の行の時はそのまま
             End If
@@ -141,7 +141,7 @@ Module SubModule
         Console.WriteLine("ShellExecute Start")
         ' ShellExecute returns a value above 32 on success. The last argument 0 hides the
         ' application's window.
-        lRet = MainModule.ShellExecute(1, "print", strFilename, vbNullString, vbNullString, 0)
+        lRet = MainModule.ShellExecute(1, "print", strFilename, "", "", 0)
         Console.WriteLine("ShellExecute End")
         If lRet < 32 Then
             Call INS_ExecError(lRet, strFilename)
