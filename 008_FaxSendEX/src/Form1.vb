@@ -251,7 +251,7 @@ Public Class Form1
 
             'Link作成
             RetInt = AxSfwDoc1.MakeStarFaxLnkFile(strCvrCv, strDocCv, strLnkCv)
-            Call DispListStatus("CoverToSendFile:", RetInt)
+            Call DispListStatus("MakeStarFaxLnkFile:", RetInt)
             ' Any nonzero result stops here, before anything is sent.
             If RetInt <> 0 Then
                 Exit Sub

@@ -115,6 +115,8 @@ Public Class Form1
         End If
         If lRV <> 0 Then
             MsgBox("SetupPrinterに失敗しました", MsgBoxStyle.Critical, s_cstTITLE)
+            s_strTIFFFILE = ""
+            TextFILE.Text = ""
             Exit Sub
         End If
 
