@@ -15,7 +15,7 @@ Public Class Form1Tests
         End Using
         form.FileIn1.Text = If(source = "", "", Path.Combine(folder, source))
         form.FileOut.Text = If(target = "", "", Path.Combine(folder, target))
-        Return ClickAnswering(form.CommandOK, AddressOf CloseIt)
+        Return Answering(AddressOf form.CommandOK.PerformClick)
     End Function
 
     ' ComboType 5 is JPEG (7) and ComboSize 5 is 11×17 inches (10): 1100×1700 pixels at 100 dpi. ComboMode 4
@@ -74,8 +74,8 @@ Public Class Form1Tests
         Dim source As String = Path.Combine(folder, "in.tif"), target As String = Path.Combine(folder, "new.tif")
         File.WriteAllText(source, "")
         Using form As Form1 = Shown(Of Form1)()
-            ClickAnswering(form.CommandFB1, Choose(source))
-            ClickAnswering(form.CommandFBO, Choose(target))
+            Answering(AddressOf form.CommandFB1.PerformClick, Choose(source))
+            Answering(AddressOf form.CommandFBO.PerformClick, Choose(target))
             Assert.Equal(source, form.FileIn1.Text)
             Assert.Equal(target, form.FileOut.Text)
         End Using

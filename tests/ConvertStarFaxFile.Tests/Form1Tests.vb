@@ -16,7 +16,7 @@ Public Class Form1Tests
         form.FileIn1.Text = If(source = "", "", Path.Combine(folder, source))
         form.FileOut.Text = If(target = "", "", Path.Combine(folder, target))
         form.TextPage.Text = page
-        Return ClickAnswering(form.CommandOK, AddressOf CloseIt)
+        Return Answering(AddressOf form.CommandOK.PerformClick)
     End Function
 
     <Fact>
@@ -59,8 +59,8 @@ Public Class Form1Tests
         File.WriteAllText(source, "")
         File.WriteAllText(target, "")
         Using form As Form1 = Shown(Of Form1)()
-            ClickAnswering(form.CommandFB1, Choose(source))
-            ClickAnswering(form.CommandFBO, Choose(target))
+            Answering(AddressOf form.CommandFB1.PerformClick, Choose(source))
+            Answering(AddressOf form.CommandFBO.PerformClick, Choose(target))
             Assert.Equal(source, form.FileIn1.Text)
             Assert.Equal(target, form.FileOut.Text)
         End Using

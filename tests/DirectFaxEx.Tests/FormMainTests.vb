@@ -41,26 +41,6 @@ Public Class FormMainTests
         Return {image, text}
     End Function
 
-    ''' <summary>Runs the call; a message box it shows is closed from a timer. Returns the box's text (Nothing when none).</summary>
-    Private Shared Function Answering(ByVal a As Action) As String
-        Dim said As String = Nothing
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If f.Modal Then
-                                           timer.Stop()
-                                           said = CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
-                                           f.Close()
-                                           Exit For
-                                       End If
-                                   Next
-                               End Sub
-        timer.Start()
-        a()
-        timer.Dispose()
-        Return said
-    End Function
-
     <Fact>
     Public Sub Load_ListsTheFilesOnTheCommandLine()
         Assert.NotEqual("", Command())

@@ -55,7 +55,7 @@ Public Class Form1Tests
     Public Sub ScanWithoutANameCallsNothing()
         Using form As Form1 = Shown(Of Form1)()
             Environment.SetEnvironmentVariable("SFW_TWAIN_SOURCE", Nothing)
-            Assert.Equal("保存ファイルを入力して下さい", ClickAnswering(form.CommandOK, AddressOf CloseIt))
+            Assert.Equal("保存ファイルを入力して下さい", Answering(AddressOf form.CommandOK.PerformClick))
             Assert.Equal("", form.LabelRet.Text)
         End Using
     End Sub
@@ -65,7 +65,7 @@ Public Class Form1Tests
         Dim name As String = Path.Combine(Scratch(), "chosen.tif")
         File.WriteAllText(name, "")
         Using form As Form1 = Shown(Of Form1)()
-            ClickAnswering(form.CommandFBO, Choose(name))
+            Answering(AddressOf form.CommandFBO.PerformClick, Choose(name))
             Assert.Equal(name, form.FileOut.Text)
         End Using
     End Sub

@@ -86,7 +86,7 @@ Public Class MainFrameTests
         File.Delete(Cell(0, 4))
         frm.LogList.Items(0).Selected = True
 
-        Dim strSeen As String = CloseModal(AddressOf frm.NowReSendToolStripMenuItem.PerformClick)
+        Dim strSeen As String = Answering(AddressOf frm.NowReSendToolStripMenuItem.PerformClick)
 
         Assert.Contains("エラーが発生した為、FAX送信できません", strSeen)
         Assert.Equal(2, frm.AxSTARFAX1.QueCount())
@@ -118,7 +118,7 @@ Public Class MainFrameTests
         frm.AxSTARFAX1.QueDeleteEx(CInt(Cell(0, 5)))
         frm.LogList.Items(0).Selected = True
 
-        Dim strSeen As String = CloseModal(AddressOf frm.削除DToolStripMenuItem.PerformClick)
+        Dim strSeen As String = Answering(AddressOf frm.削除DToolStripMenuItem.PerformClick)
 
         Assert.Contains("選択された未送信情報を削除できませんでした", strSeen)
     End Sub
@@ -153,7 +153,7 @@ Public Class MainFrameTests
     <Fact>
     Public Sub VersionShowsTheVersionDialog()
         Open()
-        Dim strSeen As String = CloseModal(AddressOf frm.バージョン情報VToolStripMenuItem.PerformClick)
+        Dim strSeen As String = Answering(AddressOf frm.バージョン情報VToolStripMenuItem.PerformClick)
 
         Assert.Contains("FAX情報表示のバージョン情報 " & GetType(MainFrame).Assembly.GetName().Version.ToString(), strSeen)
     End Sub

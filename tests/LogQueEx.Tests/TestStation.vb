@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -53,35 +52,6 @@ Friend Module TestStation
             Thread.Sleep(50)
         Loop While Now < tEnd
         Return False
-    End Function
-
-    ''' <summary>
-    ''' Runs the action, closing the first modal window (message box or dialog) that it opens; returns that
-    ''' window's title, text fields and controls' texts (Nothing if none opened).
-    ''' </summary>
-    Friend Function CloseModal(ByVal action As Action) As String
-        Dim strSeen As String = Nothing
-        Using tm As New System.Windows.Forms.Timer With {.Interval = 200}
-            AddHandler tm.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms
-                                        If f.Modal Then
-                                            strSeen = f.Text
-                                            For Each fi As FieldInfo In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance)
-                                                If fi.FieldType Is GetType(String) Then strSeen &= vbLf & CStr(fi.GetValue(f))
-                                            Next
-                                            For Each c As Control In f.Controls
-                                                strSeen &= vbLf & c.Text
-                                            Next
-                                            tm.Stop()
-                                            f.Close()
-                                            Exit For
-                                        End If
-                                    Next
-                                End Sub
-            tm.Start()
-            action()
-        End Using
-        Return strSeen
     End Function
 
 End Module

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 
 ''' <summary>
 ''' Test helper: Form1 shown on a fresh station folder, and clicks whose handler shows a message
@@ -26,29 +25,7 @@ Friend Module Ui
 
     ''' <summary>Clicks the button; a message box it shows is answered with answer. Returns its text (Nothing when none showed).</summary>
     Friend Function Click(ByVal button As Button, Optional ByVal answer As DialogResult = DialogResult.OK) As String
-        Dim said As String = Nothing
-        Dim boxes As New List(Of Form)
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If f.Modal AndAlso Not boxes.Contains(f) Then
-                                           Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                           said = If(text Is Nothing, f.Text, CStr(text.GetValue(f)))
-                                           boxes.Add(f)
-                                           f.DialogResult = answer
-                                           Exit For
-                                       End If
-                                   Next
-                               End Sub
-        timer.Start()
-        Try
-            button.PerformClick()
-        Finally
-            timer.Dispose()
-        End Try
-        ' Disposed here: Mono's finalizer of an undisposed message box fails at process exit.
-        boxes.ForEach(Sub(f) f.Dispose())
-        Return said
+        Return Answering(AddressOf button.PerformClick, Sub(f) f.DialogResult = answer)
     End Function
 
     ''' <summary>The exit test's child process: prints the document's path, then exits through 終了 (End stops it with code 0).</summary>
