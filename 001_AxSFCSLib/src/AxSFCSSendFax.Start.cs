@@ -22,5 +22,14 @@ namespace AxSFCSLib
 				AxComponentStart.Advise(ocx, eventMulticaster, typeof(SFCSLib._DSFCSSendFaxEvents));
 			}
 		}
+
+		/// <summary>
+		/// Off Windows the control has no mnemonic (the form asks each child for one when a character
+		/// key reaches no other control, and AxHost's own answer throws there); on Windows as usual.
+		/// </summary>
+		protected override bool ProcessMnemonic(char charCode)
+		{
+			return !AxComponentStart.OffWindows && base.ProcessMnemonic(charCode);
+		}
 	}
 }

@@ -23,5 +23,14 @@ namespace AxSFW95Lib
 			this.eventMulticaster = new AxSTARFAXEventMulticaster(this);
 			AxComponentStart.Advise(this.ocx, this.eventMulticaster, typeof(SFW95Lib._DSFW95Events));
 		}
+
+		/// <summary>
+		/// Off Windows the control has no mnemonic (the form asks each child for one when a character
+		/// key reaches no other control, and AxHost's own answer throws there); on Windows as usual.
+		/// </summary>
+		protected override bool ProcessMnemonic(char charCode)
+		{
+			return !AxComponentStart.OffWindows && base.ProcessMnemonic(charCode);
+		}
 	}
 }

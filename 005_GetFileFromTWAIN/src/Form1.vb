@@ -2,11 +2,10 @@ Public Class Form1
 
 #Region "アプリケーション終了処理"
     ''' <summary>
-    ''' End stops the process at once. It raises no FormClosing events and does not dispose the form
-    ''' or the scan component.
+    ''' Closing the main form ends the application.
     ''' </summary>
     Private Sub CommandCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CommandCancel.Click
-        End
+        Close()
     End Sub
 #End Region
 

@@ -15,7 +15,7 @@ Public Class Form1
 #End Region
 
     Private Sub CommandCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CommandCancel.Click
-        End
+        Close()
     End Sub
 
     Private Sub CommandFB1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CommandFB1.Click

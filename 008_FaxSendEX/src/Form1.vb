@@ -94,10 +94,10 @@ Public Class Form1
 #Region "終了ボタン"
     Private Sub CommandExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandExit.Click
 
-        ' End stops the process at once without further form events. Work files and event
-        ' registration must be cleaned up before it.
+        ' Closing the main form ends the application; no form event cleans up, so the work files
+        ' and the event registration are cleaned up before it.
         Call Form_Terminate_Renamed()
-        End
+        Close()
     End Sub
 #End Region
 

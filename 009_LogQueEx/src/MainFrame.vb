@@ -28,6 +28,7 @@ Public Class MainFrame
     Private Sub MainFrame_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'メニューの表示
         TreeLogType.ExpandAll()
+        TreeLogType.SelectedNode = TreeLogType.Nodes(0)
 
         'イベントチェックの開始
         AxSTARFAX1.EventCheckStart()

@@ -9,7 +9,7 @@ Public Class Form1
 	End Sub
 
     Private Sub CommandCansel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CommandCansel.Click
-		End
+		Close()
 	End Sub
 
 	Private Sub CommandFB1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CommandFB1.Click

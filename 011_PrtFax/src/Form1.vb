@@ -58,8 +58,8 @@ Public Class Form1
     End Sub
 
     Private Sub CommandCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CommandCancel.Click
-        procEnd()
-        End
+        ' FormClosed cleans up (procEnd); closing the main form ends the application.
+        Close()
     End Sub
 
     ''' <summary>
@@ -81,6 +81,7 @@ Public Class Form1
         Dim lRV As Integer
 
         Dim strFILE As String
+        Dim strPath As String
         strFILE = ""
 
         ' Mode 1 is set by OptionNAMESET, 0 by OptionNAMEAUTO.
@@ -91,8 +92,8 @@ Public Class Form1
                 Exit Sub
             End If
             strFILE = strFILE & ".TIF"
-            s_strTIFFFILE = s_strOutFolder & "\" & strFILE
-            If Dir(s_strTIFFFILE) <> "" Then
+            strPath = s_strOutFolder & "\" & strFILE
+            If Dir(strPath) <> "" Then
                 iStatus = MsgBox("指定されたTIFFファイルは既に存在します。" & vbCrLf & _
                                  "上書きしてよろしいですか？", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, s_cstTITLE)
                 If iStatus <> MsgBoxResult.Ok Then
@@ -104,8 +105,10 @@ Public Class Form1
             ' same second get the same name.
             strFILE = "TEST" & Format(Now, "yyMMddHHmmss")
             strFILE = strFILE & ".TIF"
-            s_strTIFFFILE = s_strOutFolder & "\" & strFILE
+            strPath = s_strOutFolder & "\" & strFILE
         End If
+        ' The path becomes the current document only once the overwrite question has passed.
+        s_strTIFFFILE = strPath
 
         lRV = AxSTARFAX1.SetupPrinter(s_strTIFFFILE, "")
         ' Any file already at this path is removed after SetupPrinter, so the wait loop below sees

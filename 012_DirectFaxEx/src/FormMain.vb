@@ -48,10 +48,9 @@ Public Class FormMain
         Cursor = Cursors.Default
 
         ' 一時ファイルと送信ファイルの削除
-        Do While Dir(strTempPath & i & ".$$$") <> ""
-            Kill(strTempPath & i & ".$$$")
-            i = i + 1
-        Loop
+        For i = 0 To ListSendFile.Items.Count - 1
+            If Dir(strTempPath & i & ".$$$") <> "" Then Kill(strTempPath & i & ".$$$")
+        Next
         If Dir(strSfp) <> "" Then Kill(strSfp)
     End Sub
 

@@ -66,20 +66,17 @@ Public Class Form1Tests
         End Using
     End Sub
 
-    ''' <summary>
-    ''' The child process of the next test: starts the program through its own entry point (My.Application, startup
-    ''' form Form1) and clicks キャンセル once the form is up; End stops the process with code 0.
-    ''' </summary>
+    ''' <summary>The child process of the next test: キャンセル after the message box of 実行 with no names.</summary>
     Shared Function Main() As Integer
-        Environment.SetEnvironmentVariable("SFW_STATION", Scratch())
-        AddHandler Application.Idle, Sub() DirectCast(Application.OpenForms(0), Form1).CommandCancel.PerformClick()
-        GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}})
-        Return 1
+        Return RunProgram(Of Form1)(Sub(form)
+                                        Answering(AddressOf form.CommandOK.PerformClick)
+                                        form.CommandCancel.PerformClick()
+                                    End Sub)
     End Function
 
     <Fact>
-    Public Sub ProgramStartsAndExitEndsIt()
-        Assert.Equal(0, ChildExitCode())
+    Public Sub ProgramStartsAndExitAfterAMessageEndsIt()
+        Assert.Equal(Returned, ChildExitCode())
     End Sub
 
 End Class

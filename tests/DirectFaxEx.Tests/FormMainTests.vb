@@ -85,12 +85,12 @@ Public Class FormMainTests
     End Sub
 
     <Fact>
-    Public Sub Send_QueuesOneFaxOfBothFiles()
+    Public Sub Send_QueuesOneFaxOfBothFilesPastAMissingOne()
         Dim files As String() = TwoFiles()
         form.CommandAllRemove.PerformClick()
-        SubModule.SUB_CommandLineTreatment(Join(files, " "))
+        SubModule.SUB_CommandLineTreatment(Path.Combine(folder, "gone.txt") & " " & Join(files, " "))
         form.ComboFaxNo.Text = "03-1234-5678"
-        Assert.Null(Answering(AddressOf form.CommandSend.PerformClick))
+        Assert.Contains("gone.txt", Answering(AddressOf form.CommandSend.PerformClick))
         Assert.Equal(1, form.AxSTARFAX1.QueCount())
         form.AxSTARFAX1.QueReadEx(0)
         Assert.Equal("03-1234-5678", form.AxSTARFAX1.QueTelNumber)

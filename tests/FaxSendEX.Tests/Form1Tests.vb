@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Linq
-Imports System.Reflection
 
 ' Each job of FaxSendEX through Form1 as the program builds it, against the stand-ins in a fresh station folder.
 Public Class Form1Tests
@@ -190,6 +189,15 @@ Public Class Form1Tests
         Assert.Equal({doc, cover}, {form.TextDOC.Text, form.TextCVR.Text})
     End Sub
 
+    ' A character that the focused button does not take makes the form ask every control, the Ax ones too, for a mnemonic.
+    <Fact>
+    Public Sub CharacterKeyOnAFocusedButton_LeavesTheFormUp()
+        form.CommandMonExec.Focus()
+        Dim key As Message = Message.Create(form.CommandMonExec.Handle, &H102, New IntPtr(AscW("a"c)), IntPtr.Zero)
+        Assert.False(form.CommandMonExec.PreProcessMessage(key))
+        Assert.False(form.IsDisposed)
+    End Sub
+
     <Fact>
     Public Sub StatusClear_EmptiesList()
         form.CommandMonExec.PerformClick()
@@ -197,12 +205,13 @@ Public Class Form1Tests
         Assert.Empty(Status())
     End Sub
 
-    ' The exit button ends the process (End); what it does before that is called as it calls it.
+    ' The exit button cleans up and closes the main form, which ends the program.
     <Fact>
-    Public Sub Exit_DeletesWorkFilesAndEndsEvents()
+    Public Sub Exit_DeletesWorkFilesEndsEventsAndCloses()
         Send(Page("doc.bmp", Color.Black), "")
         Assert.True(File.Exists(SendFile("SFD")))
-        GetType(FaxSendEX.Form1).GetMethod("Form_Terminate_Renamed", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, Nothing)
+        form.CommandExit.PerformClick()
+        Assert.True(form.IsDisposed)
         Assert.False(File.Exists(SendFile("SFD")))
         PumpUntil(Function() form.AxSTARFAX1.LogCount() > 0)
         Application.DoEvents()

@@ -6,14 +6,10 @@ Public Class MainFrameTests
 
     Private ReadOnly frm As New MainFrame
 
-    ''' <summary>
-    ''' Shows the form on a station made first. On a desktop the tree has focus at start and selects
-    ''' ログ; without a window manager nothing is focused, so the test selects it as the user would.
-    ''' </summary>
+    ''' <summary>Shows the form on a station made first.</summary>
     Private Sub Open(Optional ByVal blSent As Boolean = False)
         NewStation(blSent)
         frm.Show()
-        frm.TreeLogType.SelectedNode = frm.TreeLogType.Nodes(0)
     End Sub
 
     Private Sub SelectNode(ByVal strName As String)
@@ -64,6 +60,17 @@ Public Class MainFrameTests
             Assert.True(WaitFor(Function() frm.LogList.Items.Count > 0))
             fax.MonExit()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AtStartTheOverviewStaysThroughDeleteAndAStationEvent()
+        Open()
+        frm.削除DToolStripMenuItem.PerformClick()
+        Assert.Equal(2, frm.AxSTARFAX1.QueCount())
+        Dim Shown As ListViewItem = frm.LogList.Items(0)
+        frm.AxSTARFAX1.FaxSendEx("Kato", Path.Combine(Environment.GetEnvironmentVariable("SFW_STATION"), "doc.tif"), "045-000-1111", "")
+        Assert.True(WaitFor(Function() frm.LogList.Items(0) IsNot Shown))
+        Assert.Equal({1, 3, "受信"}, New Object() {frm.LogList.Columns.Count, frm.LogList.Items.Count, Cell(2, 0)})
     End Sub
 
     <Fact>

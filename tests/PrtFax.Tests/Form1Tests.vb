@@ -33,13 +33,18 @@ Public Class Form1Tests
     <Fact>
     Public Sub Create_typed_name_asks_before_overwriting()
         Using form As Form1 = Shown()
+            Click(form.CommandPRINT)
+            Dim current As String = form.TextFILE.Text
             form.OptionNAMESET.Checked = True
             Assert.True(form.TextNAMESET.Enabled)
             form.TextNAMESET.Text = "得意先"
-            Click(form.CommandPRINT)
             Dim doc As String = Path.Combine(SendFolder(), "得意先.TIF")
             File.WriteAllText(doc, "old")
             Assert.Contains("上書き", Click(form.CommandPRINT, DialogResult.Cancel))
+            ' Cancelled, the document current before stays current: ③ sends and removes it, not the kept file.
+            form.TextFAX.Text = "03-1234-5678"
+            Assert.Null(Click(form.CommandOK))
+            Assert.False(File.Exists(current))
             Assert.Equal("old", File.ReadAllText(doc))
             Click(form.CommandPRINT, DialogResult.OK)
             Using page As Image = Image.FromFile(doc)
@@ -118,15 +123,14 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Exit_deletes_the_document_and_ends_the_program()
+    Public Sub Exit_after_a_message_deletes_the_document_and_ends_the_program()
         Dim child As New ProcessStartInfo("mono", """" & Assembly.GetExecutingAssembly().Location & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        child.EnvironmentVariables("SFW_STATION") = Scratch()
         Using run As Process = Process.Start(child)
             Dim ended As Boolean = run.WaitForExit(60000)
             If Not ended Then run.Kill()
             Assert.True(ended)
             Dim doc As String = run.StandardOutput.ReadLine()
-            Assert.Equal(0, run.ExitCode)
+            Assert.Equal(Returned, run.ExitCode)
             Assert.EndsWith(".TIF", doc)
             Assert.False(File.Exists(doc))
         End Using

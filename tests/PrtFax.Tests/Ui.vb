@@ -28,14 +28,15 @@ Friend Module Ui
         Return Answering(AddressOf button.PerformClick, Sub(f) f.DialogResult = answer)
     End Function
 
-    ''' <summary>The exit test's child process: prints the document's path, then exits through 終了 (End stops it with code 0).</summary>
+    ''' <summary>The exit test's child process: ① (the document's path printed), ③ with no number (a message), then 終了.</summary>
     Function Main() As Integer
-        Dim form As Form1 = Shown()
-        form.CommandPRINT.PerformClick()
-        Console.WriteLine(form.TextFILE.Text)
-        Console.Out.Flush()
-        form.CommandCancel.PerformClick()
-        Return 1
+        Return RunProgram(Of Form1)(Sub(form)
+                                        Click(form.CommandPRINT)
+                                        Console.WriteLine(form.TextFILE.Text)
+                                        Console.Out.Flush()
+                                        Click(form.CommandOK)
+                                        form.CommandCancel.PerformClick()
+                                    End Sub)
     End Function
 
 End Module
