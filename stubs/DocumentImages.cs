@@ -1,7 +1,7 @@
 // Stand-in (part of the document component's stand-in, DocumentComponent.cs): the page work of the
-// fax SDK's document component. Reads pages with System.Drawing, changes them as the conversion
-// asks, writes JPEG through System.Drawing and BMP/TIFF bytes itself (libgdiplus writes neither
-// indexed pixels nor more than one TIFF page).
+// fax SDK's document component. Reads pages with System.Drawing (a text file: its lines drawn on fax
+// pages), changes them as the conversion asks, writes JPEG through System.Drawing and BMP/TIFF bytes
+// itself (libgdiplus writes neither indexed pixels nor more than one TIFF page).
 using System;
 using System.Collections.Generic;
 using System.Drawing;
@@ -17,6 +17,9 @@ namespace StandIns
     {
         /// <summary>First line of a link file; the next two lines name the cover and the document.</summary>
         public const string LinkHeader = "SFWLNK";
+
+        /// <summary>A fax page (the fax printer's, and a text document's): size in pixels, resolution in dpi.</summary>
+        public const int PageWidth = 1728, PageHeight = 2292, PageDx = 204, PageDy = 196;
 
         // Paper codes of SfwDoc_Define.vb with their size in 0.1 mm.
         static readonly int[][] Papers = { new[] { 0, 2100, 2970 }, new[] { 1, 2570, 3640 }, new[] { 2, 2970, 4200 },
@@ -68,11 +71,11 @@ namespace StandIns
             }
         }
 
-        /// <summary>All pages of an image file (a link file: the cover's pages, then the document's), white behind; null when unreadable.</summary>
+        /// <summary>All pages of an image or text file (a link file: the cover's pages, then the document's), white behind; null when unreadable.</summary>
         public static List<Bitmap> Load(string name)
         {
-            short comp = 0;
-            if (FileType(name, ref comp) == 6)
+            short comp = 0, type = FileType(name, ref comp);
+            if (type == 6)
             {
                 string[] lines = File.ReadAllLines(name);
                 List<Bitmap> cover = lines.Length > 2 ? Load(lines[1]) : null, doc = cover != null ? Load(lines[2]) : null;
@@ -82,13 +85,21 @@ namespace StandIns
             var pages = new List<Bitmap>();
             try
             {
-                using (Image image = Image.FromStream(new MemoryStream(File.ReadAllBytes(name))))
+                byte[] bytes = File.ReadAllBytes(name);
+                if (type == 8)
                 {
+                    DrawText(pages, Encoding.UTF8.GetString(bytes));
+                    return pages;
+                }
+                using (Image image = Image.FromStream(new MemoryStream(bytes)))
+                {
+                    // libgdiplus reads no BMP resolution (0): the header's pixels per metre give it.
+                    Func<float, int, float> dpi = (r, at) => r > 0 || type != 1 ? r : BitConverter.ToInt32(bytes, at) * 0.0254f;
                     var dimension = new FrameDimension(image.FrameDimensionsList[0]);
                     for (int i = 0, n = image.GetFrameCount(dimension); i < n; i++)
                     {
                         image.SelectActiveFrame(dimension, i);
-                        Bitmap page = Blank(image.Width, image.Height, image.HorizontalResolution, image.VerticalResolution);
+                        Bitmap page = Blank(image.Width, image.Height, dpi(image.HorizontalResolution, 38), dpi(image.VerticalResolution, 42));
                         pages.Add(page);
                         using (Graphics g = Graphics.FromImage(page))
                         {
@@ -108,6 +119,33 @@ namespace StandIns
         public static void Dispose(List<Bitmap> pages)
         {
             if (pages != null) pages.ForEach(p => p.Dispose());
+        }
+
+        /// <summary>A blank fax page.</summary>
+        public static Bitmap FaxPage()
+        {
+            return Blank(PageWidth, PageHeight, PageDx, PageDy);
+        }
+
+        /// <summary>
+        /// Draws the lines of a text (monospace, 40 px apart, 80 px margins) from the top of the first
+        /// page on, adding fax pages to the list as the lines need; a line break at the end makes no line.
+        /// </summary>
+        public static void DrawText(List<Bitmap> pages, string text)
+        {
+            string[] lines = text.Split('\n');
+            int perPage = (PageHeight - 160) / 40;
+            using (var font = new Font(FontFamily.GenericMonospace, 32, GraphicsUnit.Pixel))
+            {
+                for (int i = 0; i < lines.Length - (text.EndsWith("\n") ? 1 : 0); i++)
+                {
+                    if (i / perPage == pages.Count) pages.Add(FaxPage());
+                    using (Graphics g = Graphics.FromImage(pages[i / perPage]))
+                    {
+                        g.DrawString(lines[i].TrimEnd('\r'), font, Brushes.Black, 80, 80 + i % perPage * 40);
+                    }
+                }
+            }
         }
 
         static Bitmap Blank(int w, int h, float dx, float dy)
@@ -350,7 +388,8 @@ namespace StandIns
                 if (Encoding.ASCII.GetString(data, 6, 5) == "JFIF\0")
                 {
                     data[13] = 1;
-                    data[14] = (byte)((int)r.Dx >> 8); data[15] = (byte)r.Dx; data[16] = (byte)((int)r.Dy >> 8); data[17] = (byte)r.Dy;
+                    int dx = (int)Math.Round(r.Dx), dy = (int)Math.Round(r.Dy);
+                    data[14] = (byte)(dx >> 8); data[15] = (byte)dx; data[16] = (byte)(dy >> 8); data[17] = (byte)dy;
                 }
                 return data;
             }
@@ -378,7 +417,7 @@ namespace StandIns
                 };
                 Func<int[], byte[]> shorts = v => v.SelectMany(s => BitConverter.GetBytes((ushort)s)).ToArray();
                 uint strip = put(rows);
-                uint dpi = put(new[] { (uint)r.Dx, 1u, (uint)r.Dy, 1u }.SelectMany(BitConverter.GetBytes).ToArray());
+                uint dpi = put(new[] { (uint)Math.Round(r.Dx), 1u, (uint)Math.Round(r.Dy), 1u }.SelectMany(BitConverter.GetBytes).ToArray());
                 bool rgb = r.Bits == 24, palette = !rgb && !r.Gray;
                 var tags = new List<uint[]>
                 {

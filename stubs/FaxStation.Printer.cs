@@ -2,7 +2,8 @@
 // job becomes and gives that name to the Win32 stand-in (stubs/win32) in the environment variable
 // SFW_PRINT_FILE; the Win32 stand-in writes the job's record at that path (format in sfwin32.c:
 // "T left top right bottom fontheight format text", "L x1 y1 x2 y2 width", "F file"), and
-// TerminatePrinter renders the record into one TIFF page at the same path.
+// TerminatePrinter renders the record into TIFF pages at the same path (a printed text file takes
+// as many pages as its lines need).
 using System;
 using System.Collections.Generic;
 using System.Drawing;
@@ -15,7 +16,6 @@ namespace StandIns
     public partial class FaxStation
     {
         private const string PrintVariable = "SFW_PRINT_FILE";
-        private const int PageWidth = 1728, PageHeight = 2292;
         private string printFile;
 
         public short SetupPrinter(string FileName, string DocName)
@@ -34,27 +34,30 @@ namespace StandIns
             if (printFile == null || !File.Exists(printFile)) return SFWER_NODATA;
             string[] record = File.ReadAllLines(printFile, Encoding.UTF8);
             bool picture = false;
-            using (Bitmap page = new Bitmap(PageWidth, PageHeight))
+            List<Bitmap> pages = new List<Bitmap> { DocumentImages.FaxPage() };
+            try
             {
-                page.SetResolution(204, 196);
-                using (Graphics graphics = Graphics.FromImage(page))
+                using (Graphics graphics = Graphics.FromImage(pages[0]))
                 {
-                    graphics.Clear(Color.White);
                     foreach (string line in record)
                     {
-                        picture |= Draw(graphics, line);
+                        picture |= Draw(graphics, pages, line);
                     }
                 }
-                // One TIFF page (PackBits): black and white, or full colour where an image was printed.
-                if (!DocumentImages.Write(new List<Bitmap> { page }, printFile, 2, 5, picture ? 5 : 1, 0)) return SFWER_WRITEFAIL;
+                // TIFF pages (PackBits): black and white, or full colour where an image was printed.
+                if (!DocumentImages.Write(pages, printFile, 2, 5, picture ? 5 : 1, 0)) return SFWER_WRITEFAIL;
+            }
+            finally
+            {
+                DocumentImages.Dispose(pages);
             }
             printFile = null;
             Environment.SetEnvironmentVariable(PrintVariable, null);
             return SFWER_SUCCESS;
         }
 
-        /// <summary>Draws one item of the record; true for an image.</summary>
-        private static bool Draw(Graphics graphics, string line)
+        /// <summary>Draws one item of the record on the first page (a text file on the pages from it on); true for an image.</summary>
+        private static bool Draw(Graphics graphics, List<Bitmap> pages, string line)
         {
             string[] item = line.Split(new char[] { ' ' }, 8);
             Func<int, int> n = i => int.Parse(item[i]);
@@ -85,13 +88,13 @@ namespace StandIns
             }
             else if (item[0] == "F" && item.Length >= 2)
             {
-                return DrawFile(graphics, line.Substring(2));
+                return DrawFile(graphics, pages, line.Substring(2));
             }
             return false;
         }
 
-        /// <summary>A printed file: an image is drawn fitted to the page, anything else as lines of text.</summary>
-        private static bool DrawFile(Graphics graphics, string file)
+        /// <summary>A printed file: an image is drawn fitted to the page, anything else as lines of text on as many pages as they need.</summary>
+        private static bool DrawFile(Graphics graphics, List<Bitmap> pages, string file)
         {
             byte[] bytes = File.ReadAllBytes(file);
             try
@@ -99,7 +102,7 @@ namespace StandIns
                 using (MemoryStream stream = new MemoryStream(bytes))
                 using (Image image = Image.FromStream(stream))
                 {
-                    float scale = Math.Min((float)PageWidth / image.Width, (float)PageHeight / image.Height);
+                    float scale = Math.Min((float)DocumentImages.PageWidth / image.Width, (float)DocumentImages.PageHeight / image.Height);
                     graphics.DrawImage(image, 0, 0, image.Width * scale, image.Height * scale);
                     return true;
                 }
@@ -110,15 +113,7 @@ namespace StandIns
             catch (OutOfMemoryException)
             {
             }
-            using (Font font = new Font(FontFamily.GenericMonospace, 32, GraphicsUnit.Pixel))
-            {
-                float y = 80;
-                foreach (string line in Encoding.UTF8.GetString(bytes).Split('\n'))
-                {
-                    graphics.DrawString(line.TrimEnd('\r'), font, Brushes.Black, 80, y);
-                    y += 40;
-                }
-            }
+            DocumentImages.DrawText(pages, Encoding.UTF8.GetString(bytes));
             return false;
         }
     }

@@ -12,7 +12,7 @@
  *                                                    to the end of the line, with \\ \n \r escaped
  *   L x1 y1 x2 y2 width                              a line drawn with the selected pen
  *   F file                                           ShellExecuteA "print" of that file (absolute path)
- * The station's TerminatePrinter renders the record into a TIFF page at the same path.
+ * The station's TerminatePrinter renders the record into TIFF pages at the same path.
  *
  * Registry: HKLM\Software\<maker>\<product> (also under WOW6432Node) opens; its value whose name ends
  * in "Folder" (the install folder) reads as SFW_VIEWER_DIR, by default the folder of this library,

@@ -49,6 +49,25 @@ Public Class Form1Tests
         End Using
     End Sub
 
+    ' A BMP written at 200 dpi converts on at 200 dpi: its header's 7874 pixels per metre (libgdiplus reads no BMP
+    ' resolution), rounded in the TIFF.
+    <Fact>
+    Public Sub ConvertKeepsTheResolutionOfABmp()
+        Using form As Form1 = Shown(Of Form1)()
+            form.ComboType.SelectedIndex = 0
+            form.TextResoX.Text = "200"
+            form.TextResoY.Text = "200"
+            Convert(form, "page.png", "page.bmp")
+            form.ComboType.SelectedIndex = 1
+            form.TextResoX.Text = "0"
+            form.TextResoY.Text = "0"
+            Convert(form, "page.bmp", "out.tif")
+            Using image As Image = Image.FromFile(Path.Combine(folder, "out.tif"))
+                Assert.Equal({200.0F, 200.0F}, {image.HorizontalResolution, image.VerticalResolution})
+            End Using
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ConvertPastTheLastPageShowsBadPage()
         Using form As Form1 = Shown(Of Form1)()

@@ -103,13 +103,17 @@ Public Class Form1Tests
         Assert.True(form.WaitSfReady(10))
     End Sub
 
+    ' A text document of 120 lines fills three fax pages (53 lines a page).
     <Fact>
     Public Sub SendDoc_ConvertsAndQueues()
-        Send(Page("doc.bmp", Color.Black), "")
+        Dim doc As String = Path.Combine(station, "doc.txt")
+        File.WriteAllLines(doc, Enumerable.Range(1, 120).Select(Function(i) "line " & i))
+        Send(doc, "")
         Assert.Equal({"MonExec: 0", "ConvertStarFaxFile: 0", "FaxSendEx: 0"}, Status())
         Assert.True(form.AxSTARFAX1.QueReadEx(0) > 0)
         Assert.Equal("03-1234-5678", form.AxSTARFAX1.QueTelNumber)
         Assert.EndsWith("FAXSENDEX.SFD", form.AxSTARFAX1.QueFileName)
+        Assert.Equal(3, form.AxSfwDoc1.GetFilePageCnt(form.AxSTARFAX1.QueFileName))
     End Sub
 
     <Fact>
