@@ -88,6 +88,8 @@ namespace StandIns
                 byte[] bytes = File.ReadAllBytes(name);
                 if (type == 8)
                 {
+                    // One page at least, as the fax printer gives for an empty file.
+                    pages.Add(FaxPage());
                     DrawText(pages, Encoding.UTF8.GetString(bytes));
                     return pages;
                 }
