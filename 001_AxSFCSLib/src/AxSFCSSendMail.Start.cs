@@ -20,6 +20,9 @@ namespace AxSFCSLib
 				ocx = (SFCSLib._DSFCSSendMail)AxComponentStart.Create(GetType());
 				eventMulticaster = new AxSFCSSendMailEventMulticaster(this);
 				AxComponentStart.Advise(ocx, eventMulticaster, typeof(SFCSLib._DSFCSSendMailEvents));
+				// Here the control has no window, so it can take no focus: as a tab stop it would get the
+				// form's focus at start, and keys would reach no control.
+				TabStop = false;
 			}
 		}
 

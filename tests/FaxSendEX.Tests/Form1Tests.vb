@@ -193,10 +193,11 @@ Public Class Form1Tests
         Assert.Equal({doc, cover}, {form.TextDOC.Text, form.TextCVR.Text})
     End Sub
 
-    ' A character that the focused button does not take makes the form ask every control, the Ax ones too, for a mnemonic.
+    ' The form starts on a control with a window (an Ax one has none here, and keys would reach nothing). A character
+    ' that the focused button does not take makes the form ask every control, the Ax ones too, for a mnemonic.
     <Fact>
-    Public Sub CharacterKeyOnAFocusedButton_LeavesTheFormUp()
-        form.CommandMonExec.Focus()
+    Public Sub Keys_StartOnAButton_ACharacterThereLeavesTheFormUp()
+        Assert.Same(form.CommandMonExec, form.ActiveControl)
         Dim key As Message = Message.Create(form.CommandMonExec.Handle, &H102, New IntPtr(AscW("a"c)), IntPtr.Zero)
         Assert.False(form.CommandMonExec.PreProcessMessage(key))
         Assert.False(form.IsDisposed)
