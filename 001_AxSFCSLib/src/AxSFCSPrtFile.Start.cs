@@ -17,12 +17,9 @@ namespace AxSFCSLib
 			}
 			if (ocx == null)
 			{
-				ocx = (SFCSLib._DSFCSPrtFile)AxComponentStart.Create(GetType());
+				ocx = (SFCSLib._DSFCSPrtFile)AxComponentStart.Create(this);
 				eventMulticaster = new AxSFCSPrtFileEventMulticaster(this);
 				AxComponentStart.Advise(ocx, eventMulticaster, typeof(SFCSLib._DSFCSPrtFileEvents));
-				// Here the control has no window, so it can take no focus: as a tab stop it would get the
-				// form's focus at start, and keys would reach no control.
-				TabStop = false;
 			}
 		}
 

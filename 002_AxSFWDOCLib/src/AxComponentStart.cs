@@ -21,12 +21,15 @@ namespace AxComponents
 		}
 
 		/// <summary>
-		/// Makes the component for the wrapper type's ClsidAttribute. Throws COMException
+		/// Makes the component for the wrapper's ClsidAttribute. Throws COMException
 		/// (REGDB_E_CLASSNOTREG) when no class in the program's folder carries that CLSID.
+		/// The wrapper has no window here, so it can take no focus: as a tab stop it would get the
+		/// form's focus at start, and keys would reach no control; it is made no tab stop.
 		/// </summary>
-		internal static object Create(Type wrapperType)
+		internal static object Create(AxHost wrapper)
 		{
-			AxHost.ClsidAttribute clsidAttribute = (AxHost.ClsidAttribute)Attribute.GetCustomAttribute(wrapperType, typeof(AxHost.ClsidAttribute), true);
+			wrapper.TabStop = false;
+			AxHost.ClsidAttribute clsidAttribute = (AxHost.ClsidAttribute)Attribute.GetCustomAttribute(wrapper.GetType(), typeof(AxHost.ClsidAttribute), true);
 			Guid clsid = new Guid(clsidAttribute.Value);
 			foreach (Assembly assembly in CandidateAssemblies())
 			{

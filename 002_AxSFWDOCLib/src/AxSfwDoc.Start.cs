@@ -19,12 +19,9 @@ namespace AxSFWDOCLib
 			{
 				return;
 			}
-			this.ocx = (SFWDOCLib._DSfwDoc)AxComponentStart.Create(this.GetType());
+			this.ocx = (SFWDOCLib._DSfwDoc)AxComponentStart.Create(this);
 			this.eventMulticaster = new AxSfwDocEventMulticaster(this);
 			AxComponentStart.Advise(this.ocx, this.eventMulticaster, typeof(SFWDOCLib._DSfwDocEvents));
-			// Here the control has no window, so it can take no focus: as a tab stop it would get the
-			// form's focus at start, and keys would reach no control.
-			this.TabStop = false;
 		}
 
 		/// <summary>

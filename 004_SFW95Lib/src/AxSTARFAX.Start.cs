@@ -19,12 +19,9 @@ namespace AxSFW95Lib
 			{
 				return;
 			}
-			this.ocx = (SFW95Lib._DSFW95)AxComponentStart.Create(this.GetType());
+			this.ocx = (SFW95Lib._DSFW95)AxComponentStart.Create(this);
 			this.eventMulticaster = new AxSTARFAXEventMulticaster(this);
 			AxComponentStart.Advise(this.ocx, this.eventMulticaster, typeof(SFW95Lib._DSFW95Events));
-			// Here the control has no window, so it can take no focus: as a tab stop it would get the
-			// form's focus at start, and keys would reach no control.
-			this.TabStop = false;
 		}
 
 		/// <summary>
