@@ -94,7 +94,7 @@ Public Class CSFFaxList
                     FaxItem = New CSFFaxItem
 
                     'Add fax status data to queue item object
-                    FaxItem.iLogType = StarFax.LogType
+                    FaxItem.iLogType = LOG_TYPE_QUE
                     ' Queue entries carry no result, so 0 is stored.
                     FaxItem.iResult = 0
                     FaxItem.strDateTime = StarFax.QueDateTime

@@ -23,7 +23,7 @@ Public Class MainFrame
              ByVal hwnd As Integer, _
              ByVal wMsg As Integer, _
              ByVal wParam As Integer, _
-             ByVal lParam As String) As Integer
+             ByVal lParam As IntPtr) As Integer
 
     Private Sub MainFrame_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'メニューの表示
@@ -172,7 +172,7 @@ Public Class MainFrame
                 LogList.Items.Add(InsertItem)
             End If
             'ログ件数の表示
-            ToolStripStatusLabel1.Text = "ログ件数:" & Cnt2.ToString
+            ToolStripStatusLabel1.Text = "ログ件数:" & LogList.Items.Count.ToString
         Next
         LogList.UseWaitCursor = False
     End Sub
@@ -321,7 +321,10 @@ Public Class MainFrame
 
             ' レジストリキーの下にある 添付ファイル格納先フォルダを返します。
             val_len = 260
-            sfWinAPI.RegQueryValueExREG_SZ(hWnd, sentence, 0, 0, strVal, val_len)
+            i = sfWinAPI.RegQueryValueExREG_SZ(hWnd, sentence, 0, 0, strVal, val_len)
+            ' Without the value, or with one longer than the buffer, nothing is kept, as for an
+            ' empty value.
+            If (i <> 0) Then val_len = 1
 
             ' The reported length is taken to include the terminating null, so one character is
             ' dropped. For a stored "C:\SF\" the length is 7, giving "C:\SF\", then val_len 6
@@ -331,7 +334,7 @@ Public Class MainFrame
             val_len = val_len - 1
             sfWinAPI.RegCloseKey(hWnd)
         End If
-        ' If neither key opens, an empty string is returned.
+        ' If neither key opens, or the value can't be read, an empty string is returned.
         If (strVal <> "") Then
             If (strVal.Chars(val_len - 1) = "\") Then
                 strVal = strVal.Substring(0, val_len - 1)

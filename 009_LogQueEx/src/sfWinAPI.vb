@@ -245,15 +245,15 @@ Module sfWinAPI
     Declare Function GetTempFileName Lib "kernel32" Alias "GetTempFileNameA" ( _
         ByVal lpszPath As String, _
         ByVal lpPrefixString As String, _
-        ByVal wUnique As Long, _
-        ByVal lpTempFileName As String) As Long
+        ByVal wUnique As Integer, _
+        ByVal lpTempFileName As String) As Integer
     '
     Declare Function FindFirstChangeNotification Lib "kernel32" Alias "FindFirstChangeNotificationA" ( _
         ByVal PathName As String, _
-        ByVal WatchSubTree As Long, _
-        ByVal FilterFlags As Long) As Long
+        ByVal WatchSubTree As Integer, _
+        ByVal FilterFlags As Integer) As Integer
     '
     Declare Function FindCloseChangeNotification Lib "kernel32" ( _
-        ByVal hNotify As Long) As Long
+        ByVal hNotify As Integer) As Integer
 
 End Module

@@ -84,9 +84,8 @@ unsigned GetDriveTypeA(char *root)
 
 static int ignore_error(Display *d, XErrorEvent *e) { (void)d; (void)e; return 0; }
 
-int PostMessageA(unsigned hwnd, unsigned msg, int wParam, char *lParam)
+int PostMessageA(unsigned hwnd, unsigned msg, int wParam, intptr_t lParam)
 {
-	give_back(lParam);
 	if (!hwnd)
 		return 0;
 	Display *d = XOpenDisplay(NULL);
@@ -101,7 +100,7 @@ int PostMessageA(unsigned hwnd, unsigned msg, int wParam, char *lParam)
 	e.xclient.data.l[0] = hwnd;
 	e.xclient.data.l[1] = msg;
 	e.xclient.data.l[2] = wParam;
-	e.xclient.data.l[3] = (long)(intptr_t)lParam;
+	e.xclient.data.l[3] = (long)lParam;
 	/* A window that is gone gives BadWindow: caught here, not by the default handler (which exits). */
 	int (*old)(Display *, XErrorEvent *) = XSetErrorHandler(ignore_error);
 	int ok = XSendEvent(d, hwnd, False, 0, &e) != 0;

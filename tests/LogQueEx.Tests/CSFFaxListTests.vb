@@ -91,12 +91,14 @@ Public Class CSFFaxListTests
     <Fact>
     Public Sub QueListMinusOneTakesAllAndTheMarkerStartsTheRest()
         Dim All As New Collection, After As New Collection
+        st.Fax.LogReadEx(0)
         CSFFaxList.GetNewQueList(st.Fax, -1, All)
         CSFFaxList.GetNewQueList(st.Fax, All(1).lJobID, After)
 
         Assert.Equal("Ito Sato", Names(All))
         Dim Item As CSFFaxItem = All(1)
-        Assert.Equal({0, "092-777-8888"}, New Object() {Item.iResult, Item.strTelNumber})
+        ' Queue entries are of the queue's type, whatever log entry was read before.
+        Assert.Equal({CInt(CSFFaxList.LOG_TYPE_QUE), 0, "092-777-8888"}, New Object() {Item.iLogType, Item.iResult, Item.strTelNumber})
         Assert.True(IO.File.Exists(Item.strFileName))
         Assert.Equal("Sato", Names(After))
     End Sub
