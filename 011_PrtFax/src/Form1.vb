@@ -79,6 +79,7 @@ Public Class Form1
 
         Dim iStatus As Short
         Dim lRV As Integer
+        Dim tLimit As Date
 
         Dim strFILE As String
         Dim strPath As String
@@ -131,15 +132,25 @@ Public Class Form1
 
         Cursor = Cursors.WaitCursor
         ' Polls until the printer driver has written the file, pumping messages so the window
-        ' keeps repainting; it returns only once the file exists.
+        ' keeps repainting and sleeping a little each pass; it waits 30 seconds at most.
+        tLimit = Now.AddSeconds(30)
         Do
             Application.DoEvents()
-        Loop While Dir(s_strTIFFFILE) = ""
+            Threading.Thread.Sleep(50)
+        Loop While Dir(s_strTIFFFILE) = "" And Now < tLimit
 
-        ' Retried until TerminatePrinter returns 0.
+        ' Retried until TerminatePrinter returns 0, within the same time.
         Do
             lRV = AxSTARFAX1.TerminatePrinter()
-        Loop While lRV <> 0
+            If lRV <> 0 Then Threading.Thread.Sleep(50)
+        Loop While lRV <> 0 And Now < tLimit
+        If lRV <> 0 Then
+            Cursor = Cursors.Default
+            MsgBox("TerminatePrinterに失敗しました", MsgBoxStyle.Critical, s_cstTITLE)
+            s_strTIFFFILE = ""
+            TextFILE.Text = ""
+            Exit Sub
+        End If
 
         TextFILE.Text = s_strTIFFFILE
         Cursor = Cursors.Default
@@ -170,7 +181,9 @@ Public Class Form1
             ' Assumes lValue comes back as the stored length including the terminating null: 6 for
             ' a 5-character path keeps 5 characters.
             lValue = Len(sValue) - 1
-            RegQueryValueExREG_SZ(hKey, sK, 0, 0, sValue, lValue)
+            lRV = RegQueryValueExREG_SZ(hKey, sK, 0, 0, sValue, lValue)
+            ' Without the value, or with one longer than the buffer, nothing is kept.
+            If lRV <> 0 Then lValue = 1
             sValue = sValue.Substring(0, lValue - 1)
             lValue = lValue - 1
             RegCloseKey(hKey)
@@ -184,7 +197,7 @@ Public Class Form1
             End If
         End If
 
-        ' Empty when neither registry key could be opened.
+        ' Empty when neither registry key could be opened or the value could not be read.
         ReadStarfaxFolder = sValue
     End Function
 

@@ -121,11 +121,11 @@ Module sfWinAPI
         Dim bInheritHandle As Integer
     End Structure
 
-    Public Declare Function GetTempFileName Lib "kernel32" Alias "GetTempFileNameA" (ByVal lpszPath As String, ByVal lpPrefixString As String, ByVal wUnique As Long, ByVal lpTempFileName As String) As Long
+    Public Declare Function GetTempFileName Lib "kernel32" Alias "GetTempFileNameA" (ByVal lpszPath As String, ByVal lpPrefixString As String, ByVal wUnique As Integer, ByVal lpTempFileName As String) As Integer
 
     'Win32API Notify
-    Public Declare Function FindFirstChangeNotification Lib "kernel32" Alias "FindFirstChangeNotificationA" (ByVal PathName As String, ByVal WatchSubTree As Long, ByVal FilterFlags As Long) As Long
-    Public Declare Function FindCloseChangeNotification Lib "kernel32" (ByVal hNotify As Long) As Long
+    Public Declare Function FindFirstChangeNotification Lib "kernel32" Alias "FindFirstChangeNotificationA" (ByVal PathName As String, ByVal WatchSubTree As Integer, ByVal FilterFlags As Integer) As Integer
+    Public Declare Function FindCloseChangeNotification Lib "kernel32" (ByVal hNotify As Integer) As Integer
 
     ''' <summary>
     ''' Each flag is a single bit, and they are combined with Or for FilterFlags.

@@ -65,6 +65,28 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub Create_gives_up_when_the_printer_makes_no_document()
+        Using form As Form1 = Shown()
+            form.OptionNAMESET.Checked = True
+            form.TextNAMESET.Text = "注文"
+            Dim doc As String = Path.Combine(SendFolder(), "注文.TIF")
+            Directory.CreateDirectory(doc)  ' a folder of that name: the printer can't write the document
+            Using late As New Timer With {.Interval = 40000}
+                ' Past the program's wait, the document comes after all, so that a wait without end ends here.
+                AddHandler late.Tick, Sub()
+                                          late.Stop()
+                                          Directory.Delete(doc)
+                                          File.WriteAllText(doc, "")
+                                      End Sub
+                late.Start()
+                Assert.Equal("TerminatePrinterに失敗しました", Click(form.CommandPRINT))
+            End Using
+            Assert.Equal("", form.TextFILE.Text)
+            Assert.Equal("[①　ＦＡＸ原稿の作成] を行ってください", Click(form.CommandVIEW))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub View_opens_the_document_in_the_viewer_of_the_install_folder()
         Using form As Form1 = Shown()
             Assert.Equal("[①　ＦＡＸ原稿の作成] を行ってください", Click(form.CommandVIEW))
