@@ -161,7 +161,7 @@ Module PrinterRoutines
 					'Window95/98の場合,[Devices]セクションのキーを検索
 					strSection = "Devices"
 					lResult2 = GetProfileString(strSection, strPrName, "", strDeviceName, Len(strDeviceName))
-					strRet = strPrName & "," & strDeviceName
+					If lResult2 > 0 Then strRet = strPrName & "," & strDeviceName
 
 				Case PlatformID.Win32NT
 					hKey = CStr(HKEY_CURRENT_USER)
@@ -173,11 +173,11 @@ Module PrinterRoutines
 						' 250 matches the buffer length. On return lDummy counts the terminating
 						' null, so a 14-character value gives lDummy = 15, and Left keeps 14.
 						lDummy = 250
-						lResult3 = RegQueryValueExREG_SZ(phkResult, strPrName, 0, 0, strDeviceName, lDummy)
+						lResult2 = RegQueryValueExREG_SZ(phkResult, strPrName, 0, 0, strDeviceName, lDummy)
 						strDeviceName = Left(strDeviceName, lDummy - 1)
 						'オープンしたキーのクローズ
 						lResult3 = RegCloseKey(phkResult)
-						strRet = strPrName & "," & strDeviceName
+						If lResult2 = ERROR_SUCCESS Then strRet = strPrName & "," & strDeviceName
 					End If
 
 				' Any other platform leaves strRet empty, and the function then returns -1.

@@ -32,8 +32,9 @@ Module SubModule
     End Sub
 
     ''' <summary>
-    ''' Returns -1 after a message when the list is empty and 0 otherwise. Files that can be printed
-    ''' are turned into numbered temporary images, and all usable files are merged into strSfp.
+    ''' Returns -1 after a message when the list is empty or a file can't be printed, and 0
+    ''' otherwise. Files that can be printed are turned into numbered temporary images, and all
+    ''' usable files are merged into strSfp.
     ''' </summary>
     Function SUB_iMakeTiffFiles(ByRef iListCnt As Short, ByRef strTempPath As String, ByRef strSfp As String) As Short
         Dim sSubType As Short
@@ -82,6 +83,7 @@ Module SubModule
                     nCnt = nCnt + 1
 
                     SUB_iMakeTiffFiles = INS_iDoShellExecute(strListItem, strWork, strDrive)
+                    If SUB_iMakeTiffFiles <> 0 Then Exit Function
                 Else
                     'ほかはそのまま
                     strWork = strListItem
@@ -121,6 +123,7 @@ Module SubModule
     Function INS_iDoShellExecute(ByVal strFilename As String, ByVal strTiffName As String, ByVal strDriveLetter As String) As Short
         Dim lRet As Integer
         Dim lTermRet As Integer
+        Dim tLimit As Date
 
         ' AccessDA APIで用紙サイズを設定するために、TiffNameで空のTiffをプリンタに設定
         lRet = FormMain.AxSTARFAX1.SetupPrinter(strTiffName, "")
@@ -143,7 +146,9 @@ Module SubModule
         ' application's window.
         lRet = MainModule.ShellExecute(1, "print", strFilename, "", "", 0)
         Console.WriteLine("ShellExecute End")
-        If lRet < 32 Then
+        If lRet <= 32 Then
+            ' The printer is reset, as after a print.
+            FormMain.AxSTARFAX1.TerminatePrinter()
             Call INS_ExecError(lRet, strFilename)
             INS_iDoShellExecute = -1
             Exit Function
@@ -152,17 +157,25 @@ Module SubModule
         ' プレビュー表示ウィンドウを開くのと同じタイミングでアプリケーションにTiff作成指示が出される
         '    つまり、文書アプリケーションがプレビューウィンドウを開いた時点で、
         '            ＤＩＲ配下のTiffを使用可能になる。なので、Sleep処理は不要とする。
+        tLimit = Now.AddSeconds(60)
         Do
-            ' DoEvents keeps the form responsive while waiting for the driver to create the image.
+            ' DoEvents keeps the form responsive while waiting for the driver to create the image,
+            ' and a short sleep each pass spares the processor; it waits 60 seconds at most.
             System.Windows.Forms.Application.DoEvents()
-        Loop While Dir(strTiffName) = ""
+            Sleep(50)
+        Loop While Dir(strTiffName) = "" And Now < tLimit
 
         '一時ファイル削除　指定プリンタの戻し処理
         'ただし、2003版はPrinterのセットアップが必ず成功するとは限らない
         Do
-            ' Repeated until TerminatePrinter reports 0.
+            ' Repeated until TerminatePrinter reports 0, within the same time.
             lTermRet = FormMain.AxSTARFAX1.TerminatePrinter()
-        Loop Until lTermRet = 0
+            If lTermRet <> 0 Then Sleep(50)
+        Loop Until lTermRet = 0 Or Now >= tLimit
+        If lTermRet <> 0 Then
+            Call INS_ExecError(lTermRet, strFilename)
+            INS_iDoShellExecute = -1
+        End If
     End Function
 
     ''' <summary>

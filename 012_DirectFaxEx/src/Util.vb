@@ -60,8 +60,8 @@ Module Util
                 Exit For
             End If
         Next i
-        ' When no drive matches, sCnt stays 0, so the result starts with Chr(0).
-        UTL_strDriveLetter = Chr(sCnt) & ":\"
+        ' When no drive matches, sCnt stays 0 and the result is empty.
+        If sCnt = 0 Then UTL_strDriveLetter = "" Else UTL_strDriveLetter = Chr(sCnt) & ":\"
 
     End Function
 

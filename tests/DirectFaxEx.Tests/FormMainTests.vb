@@ -85,18 +85,27 @@ Public Class FormMainTests
     End Sub
 
     <Fact>
-    Public Sub Send_QueuesOneFaxOfBothFilesPastAMissingOne()
-        Dim files As String() = TwoFiles()
+    Public Sub Send_QueuesOneFaxOfBothFiles()
         form.CommandAllRemove.PerformClick()
-        SubModule.SUB_CommandLineTreatment(Path.Combine(folder, "gone.txt") & " " & Join(files, " "))
+        SubModule.SUB_CommandLineTreatment(Join(TwoFiles(), " "))
         form.ComboFaxNo.Text = "03-1234-5678"
-        Assert.Contains("gone.txt", Answering(AddressOf form.CommandSend.PerformClick))
+        Assert.Null(Answering(AddressOf form.CommandSend.PerformClick))
         Assert.Equal(1, form.AxSTARFAX1.QueCount())
         form.AxSTARFAX1.QueReadEx(0)
         Assert.Equal("03-1234-5678", form.AxSTARFAX1.QueTelNumber)
         Using fax As Image = Image.FromFile(form.AxSTARFAX1.QueFileName)
             Assert.Equal(2, fax.GetFrameCount(FrameDimension.Page))
         End Using
+        Assert.Empty(Directory.GetFiles(Path.Combine(folder, "station", "send")))
+    End Sub
+
+    <Fact>
+    Public Sub Send_StopsAtAFileThatCannotBePrinted()
+        form.CommandAllRemove.PerformClick()
+        SubModule.SUB_CommandLineTreatment(TwoFiles()(1) & " " & Path.Combine(folder, "gone.txt"))
+        form.ComboFaxNo.Text = "03-1234-5678"
+        Assert.Contains("gone.txt", Answering(AddressOf form.CommandSend.PerformClick))
+        Assert.Equal(0, form.AxSTARFAX1.QueCount())
         Assert.Empty(Directory.GetFiles(Path.Combine(folder, "station", "send")))
     End Sub
 
