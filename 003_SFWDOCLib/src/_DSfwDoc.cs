@@ -5,15 +5,14 @@ using System.Runtime.InteropServices.ComTypes;
 namespace SFWDOCLib
 {
     /// <summary>
-    /// Dispatch-only interface. TypeLibType 4112 is the hidden and dispatchable flags, and
-    /// InterfaceType 2 is IDispatch, so every call is routed by DispId and not by vtable slot.
+    /// Dispatch-only interface: every call is routed by DispId and not by vtable slot.
     /// Members can be reordered here without effect, but a DispId must never change or the wrong
     /// component method runs.
     /// </summary>
     [global::System.Runtime.InteropServices.ComImport]
-    [global::System.Runtime.InteropServices.TypeLibType((short)4112)]
+    [global::System.Runtime.InteropServices.TypeLibType(global::System.Runtime.InteropServices.TypeLibTypeFlags.FHidden | global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     [global::System.Runtime.InteropServices.Guid("6FA87E05-8B0E-4FBF-AB5C-8BD3CB37413D")]
-    [global::System.Runtime.InteropServices.InterfaceType((short)2)]
+    [global::System.Runtime.InteropServices.InterfaceType(global::System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     public interface _DSfwDoc
     {
         /// <summary>

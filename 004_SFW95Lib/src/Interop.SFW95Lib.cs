@@ -264,11 +264,11 @@ namespace SFW95Lib
         /// <summary>
         /// The int argument is passed to the handler unchanged.
         /// </summary>
-        public void EndConnection(int a)
+        public void EndConnection(int nRetCode)
         {
             if ((this.m_EndConnectionDelegate != null))
             {
-                this.m_EndConnectionDelegate(a);
+                this.m_EndConnectionDelegate(nRetCode);
             }
         }
         
@@ -302,10 +302,10 @@ namespace SFW95Lib
         {
             System.Runtime.InteropServices.ComTypes.IConnectionPoint pConnectionPoint = null;
             // Identifies the connection point the helpers are advised on.
-            System.Guid tmpGuid = new System.Guid(0xa7e33dea, 0xb7cd, 0x11cf, 0x85, 0xcd, 0, 0, 0xe8, 0xcd, 0x70, 0x25);
+            System.Guid eventsGuid = new System.Guid(0xa7e33dea, 0xb7cd, 0x11cf, 0x85, 0xcd, 0, 0, 0xe8, 0xcd, 0x70, 0x25);
             // The ComTypes signature returns void, so a failing HRESULT surfaces as an exception
             // and leaves m_ConnectionPoint null.
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out pConnectionPoint);
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref eventsGuid, out pConnectionPoint);
             this.m_ConnectionPoint = pConnectionPoint;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }

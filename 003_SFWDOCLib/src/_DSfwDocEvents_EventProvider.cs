@@ -8,10 +8,10 @@ namespace SFWDOCLib
 		
         private void Init()
         {
-            global::System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
-            global::System.Guid tmp = new global::System.Guid(new byte[] { 0x65, 0x00, 0x27, 0xea, 0x26, 0x4a, 0x6a, 0x40, 0x83, 0x43, 0xba, 0xcf, 0xe7, 0x58, 0x62, 0xd5 });
-            m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out pCP);
-            m_ConnectionPoint = (global::System.Runtime.InteropServices.ComTypes.IConnectionPoint)pCP;
+            global::System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
+            global::System.Guid eventsGuid = new global::System.Guid(new byte[] { 0x65, 0x00, 0x27, 0xea, 0x26, 0x4a, 0x6a, 0x40, 0x83, 0x43, 0xba, 0xcf, 0xe7, 0x58, 0x62, 0xd5 });
+            m_ConnectionPointContainer.FindConnectionPoint(ref eventsGuid, out connectionPoint);
+            m_ConnectionPoint = connectionPoint;
             // Created only after the lookup succeeds, so a failed lookup leaves the list null.
             m_aEventSinkHelpers = new global::System.Collections.ArrayList();
 		}

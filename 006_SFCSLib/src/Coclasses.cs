@@ -5,6 +5,360 @@ namespace SFCSLib
     
     
     /// <summary>
+    ///The managed wrapper coclass used to communicate with the unmanaged SFCSLib.SFCSEnv component.
+    ///</summary>
+    [ComImport]
+    [Guid("6952F734-D439-428F-A663-1CB315C2AC86")]
+    [ComSourceInterfaces("SFCSLib._DSFCSEnvEvents\0\0")]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl)]
+    [ClassInterface(ClassInterfaceType.None)]
+    public class SFCSEnvClass : SFCSLib._DSFCSEnv, SFCSEnv, _DSFCSEnvEvents_Event {
+        
+        /// <summary>
+        ///Simple Method : CheckInstall
+        ///</summary>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(1)]
+        public virtual extern int CheckInstall();
+        
+        /// <summary>
+        ///Simple Method : CheckSubFolder
+        ///</summary>
+        /// <param name="lMode">A int value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(2)]
+        public virtual extern int CheckSubFolder(int lMode);
+        
+        /// <summary>
+        ///Simple Method : CheckServiceStatus
+        ///</summary>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(3)]
+        public virtual extern int CheckServiceStatus();
+        
+        /// <summary>
+        ///Simple Method : GetSfcsFolder
+        ///</summary>
+        /// <param name="pGet">A string value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(4)]
+        public virtual extern int GetSfcsFolder([MarshalAs(UnmanagedType.BStr)] ref string pGet);
+        
+        /// <summary>
+        ///Simple Method : GetCtrlFolder
+        ///</summary>
+        /// <param name="pGet">A string value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(5)]
+        public virtual extern int GetCtrlFolder([MarshalAs(UnmanagedType.BStr)] ref string pGet);
+        
+        /// <summary>
+        ///Simple Method : GetDataFolder
+        ///</summary>
+        /// <param name="pGet">A string value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(6)]
+        public virtual extern int GetDataFolder([MarshalAs(UnmanagedType.BStr)] ref string pGet);
+        
+        /// <summary>
+        ///Simple Method : GetSubFolder
+        ///</summary>
+        /// <param name="lMode">A int value.</param>
+        /// <param name="pGet">A string value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(7)]
+        public virtual extern int GetSubFolder(
+                    int lMode, 
+                    [MarshalAs(UnmanagedType.BStr)] ref string pGet);
+        
+        /// <summary>
+        ///Simple Method : GetRunInfoString
+        ///</summary>
+        /// <param name="pSection">A string value.</param>
+        /// <param name="pKey">A string value.</param>
+        /// <param name="pDefault">A string value.</param>
+        /// <param name="pGet">A string value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(8)]
+        public virtual extern int GetRunInfoString(
+                    [MarshalAs(UnmanagedType.BStr)] string pSection, 
+                    [MarshalAs(UnmanagedType.BStr)] string pKey, 
+                    [MarshalAs(UnmanagedType.BStr)] string pDefault, 
+                    [MarshalAs(UnmanagedType.BStr)] ref string pGet);
+        
+        /// <summary>
+        ///Simple Method : GetRunInfoInt
+        ///</summary>
+        /// <param name="pSection">A string value.</param>
+        /// <param name="pKey">A string value.</param>
+        /// <param name="lDefault">A int value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(9)]
+        public virtual extern int GetRunInfoInt(
+                    [MarshalAs(UnmanagedType.BStr)] string pSection, 
+                    [MarshalAs(UnmanagedType.BStr)] string pKey, 
+                    int lDefault);
+        
+        /// <summary>
+        ///Simple Method : GetViewerFolder
+        ///</summary>
+        /// <param name="pGet">A string value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(10)]
+        public virtual extern int GetViewerFolder([MarshalAs(UnmanagedType.BStr)] ref string pGet);
+        
+        /// <summary>
+        ///Simple Method : ResetChgLineInfo
+        ///</summary>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(11)]
+        public virtual extern void ResetChgLineInfo();
+        
+        /// <summary>
+        ///Simple Method : AddChgLineInfo
+        ///</summary>
+        /// <param name="sLine">A short value.</param>
+        /// <param name="sSend">A short value.</param>
+        /// <param name="sReceive">A short value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(12)]
+        public virtual extern int AddChgLineInfo(
+                    short sLine, 
+                    short sSend, 
+                    short sReceive);
+        
+        /// <summary>
+        ///Simple Method : MakeChgLineMission
+        ///</summary>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(13)]
+        public virtual extern int MakeChgLineMission();
+        
+        /// <summary>
+        ///This method displays the component's about dialog box.
+        ///</summary>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(-552)]
+        public virtual extern void AboutBox();
+    }
+    
+    /// <summary>
+    ///The managed wrapper coclass used to communicate with the unmanaged SFCSLib.SFCSLogDiff component.
+    ///</summary>
+    [ComImport]
+    [Guid("4A794F3D-FCC4-42B4-9376-212BBAF9D25F")]
+    [ComSourceInterfaces("SFCSLib._DSFCSLogDiffEvents\0\0")]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl)]
+    [ClassInterface(ClassInterfaceType.None)]
+    public class SFCSLogDiffClass : SFCSLib._DSFCSLogDiff, SFCSLogDiff, _DSFCSLogDiffEvents_Event {
+        
+        /// <summary>
+        ///Simple Method : GetRecvAddNoti
+        ///</summary>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(1)]
+        public virtual extern int GetRecvAddNoti();
+        
+        /// <summary>
+        ///Simple Method : GetRecvRecItemString
+        ///</summary>
+        /// <param name="sItem">A short value.</param>
+        /// <param name="pGet">A string value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(2)]
+        public virtual extern int GetRecvRecItemString(
+                    short sItem, 
+                    [MarshalAs(UnmanagedType.BStr)] ref string pGet);
+        
+        /// <summary>
+        ///Simple Method : GetRecvRecItemInt
+        ///</summary>
+        /// <param name="sItem">A short value.</param>
+        /// <param name="plGet">A int value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(3)]
+        public virtual extern int GetRecvRecItemInt(short sItem, ref int plGet);
+        
+        /// <summary>
+        ///Simple Method : GetSendAddNoti
+        ///</summary>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(4)]
+        public virtual extern int GetSendAddNoti();
+        
+        /// <summary>
+        ///Simple Method : GetSendRecItemString
+        ///</summary>
+        /// <param name="sItem">A short value.</param>
+        /// <param name="pGet">A string value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(5)]
+        public virtual extern int GetSendRecItemString(
+                    short sItem, 
+                    [MarshalAs(UnmanagedType.BStr)] ref string pGet);
+        
+        /// <summary>
+        ///Simple Method : GetSendRecItemInt
+        ///</summary>
+        /// <param name="sItem">A short value.</param>
+        /// <param name="plGet">A int value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(6)]
+        public virtual extern int GetSendRecItemInt(short sItem, ref int plGet);
+        
+        /// <summary>
+        ///Simple Method : GetRecvDelNoti
+        ///</summary>
+        /// <param name="pGetJobID">A string value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(7)]
+        public virtual extern int GetRecvDelNoti([MarshalAs(UnmanagedType.BStr)] ref string pGetJobID);
+        
+        /// <summary>
+        ///Simple Method : GetSendDelNoti
+        ///</summary>
+        /// <param name="pGetJobID">A string value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(8)]
+        public virtual extern int GetSendDelNoti([MarshalAs(UnmanagedType.BStr)] ref string pGetJobID);
+        
+        /// <summary>
+        ///This method displays the component's about dialog box.
+        ///</summary>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(-552)]
+        public virtual extern void AboutBox();
+    }
+    
+    /// <summary>
+    ///The managed wrapper coclass used to communicate with the unmanaged SFCSLib.SFCSLogQue component.
+    ///</summary>
+    [ComImport]
+    [Guid("6D47A8A9-A14A-4EF7-9D51-5D5F53DAFD56")]
+    [ComSourceInterfaces("SFCSLib._DSFCSLogQueEvents\0\0")]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl)]
+    [ClassInterface(ClassInterfaceType.None)]
+    public class SFCSLogQueClass : SFCSLib._DSFCSLogQue, SFCSLogQue, _DSFCSLogQueEvents_Event {
+        
+        /// <summary>
+        ///Simple Method : Load
+        ///</summary>
+        /// <param name="sDlg">A short value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(1)]
+        public virtual extern int Load(short sDlg);
+        
+        /// <summary>
+        ///Simple Method : Release
+        ///</summary>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(2)]
+        public virtual extern void Release();
+        
+        /// <summary>
+        ///Simple Method : Reload
+        ///</summary>
+        /// <param name="sDlg">A short value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(3)]
+        public virtual extern int Reload(short sDlg);
+        
+        /// <summary>
+        ///Simple Method : GetRecCount
+        ///</summary>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(4)]
+        public virtual extern int GetRecCount();
+        
+        /// <summary>
+        ///Simple Method : GetRecItemString
+        ///</summary>
+        /// <param name="lRec">A int32 value.</param>
+        /// <param name="sItem">A short value.</param>
+        /// <param name="pGet">A string value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(5)]
+        public virtual extern int GetRecItemString(
+                    int lRec, 
+                    short sItem, 
+                    [MarshalAs(UnmanagedType.BStr)] ref string pGet);
+        
+        /// <summary>
+        ///Simple Method : GetRecItemInt
+        ///</summary>
+        /// <param name="lRec">A int32 value.</param>
+        /// <param name="sItem">A short value.</param>
+        /// <param name="plGet">A int value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(6)]
+        public virtual extern int GetRecItemInt(int lRec, short sItem, ref int plGet);
+        
+        /// <summary>
+        ///Simple Method : ResetDelInfo
+        ///</summary>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(7)]
+        public virtual extern void ResetDelInfo();
+        
+        /// <summary>
+        ///Simple Method : AddDelInfo
+        ///</summary>
+        /// <param name="pJobID">A string value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(8)]
+        public virtual extern int AddDelInfo([MarshalAs(UnmanagedType.BStr)] string pJobID);
+        
+        /// <summary>
+        ///Simple Method : MakeDelMission
+        ///</summary>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(9)]
+        public virtual extern int MakeDelMission();
+        
+        /// <summary>
+        ///Simple Method : GetRecComStatus
+        ///</summary>
+        /// <param name="lRec">A int32 value.</param>
+        /// <param name="plGetStatus">A int value.</param>
+        /// <returns>A int value.</returns>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(10)]
+        public virtual extern int GetRecComStatus(int lRec, ref int plGetStatus);
+        
+        /// <summary>
+        ///This method displays the component's about dialog box.
+        ///</summary>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(-552)]
+        public virtual extern void AboutBox();
+    }
+    
+    /// <summary>
     /// Runtime-callable wrapper for the COM class whose CLSID is this GUID. ComImport means the
     /// runtime creates the object through COM, so the GUID must match the registered class exactly.
     /// The event source string lists interface names separated by null characters and ends with an
@@ -342,111 +696,5 @@ namespace SFCSLib
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         [PreserveSig()]
         public virtual extern void AboutBox();
-    }
-
-    /// <summary>
-    /// Dispatch-only interface, so every call goes through IDispatch::Invoke by DispId. The order
-    /// of members in this declaration does not matter, but each DispId and parameter type must
-    /// match the component. The interface is marked hidden in the type library.
-    /// </summary>
-    [ComImportAttribute()]
-    [GuidAttribute("B53308B5-639F-4983-8B18-00D3115C5F1D")]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
-    [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
-    public interface _DSFCSEnv
-    {
-        /// <summary>
-        /// The component's status code comes back directly as an int and is not thrown as an
-        /// exception.
-        /// </summary>
-        [DispId(1)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        [PreserveSig()]
-        int CheckInstall();
-
-        /// <summary>
-        /// lMode selects which subfolder is meant. Its allowed values are defined by the component,
-        /// not here.
-        /// </summary>
-        [DispId(2)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        [PreserveSig()]
-        int CheckSubFolder(int lMode);
-
-        [DispId(3)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        [PreserveSig()]
-        int CheckServiceStatus();
-
-        [DispId(4)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        [PreserveSig()]
-        int GetSfcsFolder([MarshalAs(UnmanagedType.BStr)] ref string pGet);
-
-        [DispId(5)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        [PreserveSig()]
-        int GetCtrlFolder([MarshalAs(UnmanagedType.BStr)] ref string pGet);
-
-        [DispId(6)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        [PreserveSig()]
-        int GetDataFolder([MarshalAs(UnmanagedType.BStr)] ref string pGet);
-
-        [DispId(7)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        [PreserveSig()]
-        int GetSubFolder(int lMode, [MarshalAs(UnmanagedType.BStr)] ref string pGet);
-
-        /// <summary>
-        /// pDefault is passed alongside the lookup, and the resulting text comes back through pGet.
-        /// The int return is the status, not the value.
-        /// </summary>
-        [DispId(8)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        [PreserveSig()]
-        int GetRunInfoString([MarshalAs(UnmanagedType.BStr)] string pSection, [MarshalAs(UnmanagedType.BStr)] string pKey, [MarshalAs(UnmanagedType.BStr)] string pDefault, 
-                              [MarshalAs(UnmanagedType.BStr)] ref string pGet);
-
-        /// <summary>
-        /// Unlike the string variant, this one returns the value itself as the int. No separate
-        /// status can come back, so a failure cannot be told apart from a stored number.
-        /// </summary>
-        [DispId(9)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        [PreserveSig()]
-        int GetRunInfoInt([MarshalAs(UnmanagedType.BStr)] string pSection, [MarshalAs(UnmanagedType.BStr)] string pKey, int lDefault);
-
-        [DispId(10)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        [PreserveSig()]
-        int GetViewerFolder([MarshalAs(UnmanagedType.BStr)] ref string pGet);
-
-        [DispId(11)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        [PreserveSig()]
-        void ResetChgLineInfo();
-
-        /// <summary>
-        /// The three shorts are 16-bit and passed positionally as sLine, sSend and sReceive. Mixing
-        /// up their order changes the meaning without any error.
-        /// </summary>
-        [DispId(12)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        [PreserveSig()]
-        int AddChgLineInfo(short sLine, short sSend, short sReceive);
-
-        [DispId(13)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        [PreserveSig()]
-        int MakeChgLineMission();
-
-        /// <summary>
-        /// Standard about-box DispId -552, the same as on the control classes.
-        /// </summary>
-        [DispId(-552)]
-        [MethodImplAttribute(MethodImplOptions.InternalCall)]
-        [PreserveSig()]
-        void AboutBox();
     }
 }
