@@ -169,8 +169,8 @@ Public Class Form1
         '作業ファイルの削除
         Call SUB_ClearSendFile()
 
-        ' A status of 0 is treated as the station not running, and nothing is converted or sent.
-        If AxSTARFAX1.MonStatus() = 0 Then
+        ' A status of MSG_NOMONITOR is treated as the station not running, and nothing is converted or sent.
+        If AxSTARFAX1.MonStatus() = MSG_NOMONITOR Then
             Call DispListStatus("FaxSendEx:", "Please MonExec")
             Exit Sub
         End If
@@ -197,7 +197,7 @@ Public Class Form1
 
         'カラー判定
         If s_iSendMode = 1 Then
-            If AxSfwDoc1.IsCoverColor(Me.TextCVR.Text) = 2 Then
+            If AxSfwDoc1.IsCoverColor(Me.TextCVR.Text) = SFWDOC_CvrChk_Color Then
                 bColor = True
             End If
         Else
@@ -252,8 +252,8 @@ Public Class Form1
             'Link作成
             RetInt = AxSfwDoc1.MakeStarFaxLnkFile(strCvrCv, strDocCv, strLnkCv)
             Call DispListStatus("MakeStarFaxLnkFile:", RetInt)
-            ' Any nonzero result stops here, before anything is sent.
-            If RetInt <> 0 Then
+            ' Any result but SFWDOC_SUCCESS stops here, before anything is sent.
+            If RetInt <> SFWDOC_SUCCESS Then
                 Exit Sub
             End If
         End If
@@ -353,11 +353,11 @@ Public Class Form1
         Do
             ConnectionStatus = AxSTARFAX1.MonStatus()
             Select Case ConnectionStatus
-                Case 501 '501   STARFAXステーション起動中
+                Case MSG_WAIT '501   STARFAXステーション起動中
                     Exit Do
-                Case 509 '509    STARFAXステーション起動中(OPERLOCK)
+                Case MSG_STOPED '509    STARFAXステーション起動中(OPERLOCK)
                     Exit Do
-                Case 519 '519   ユーザー使用中状態
+                Case MSG_TERM '519   ユーザー使用中状態
                     Exit Do
                 Case Else 'Others
                     'Wait
@@ -373,7 +373,7 @@ Public Class Form1
             End If
         Loop
         ' The loop also ends on timeout, so the last status read is checked again here.
-        If ConnectionStatus = 501 Or ConnectionStatus = 509 Or ConnectionStatus = 519 Then
+        If ConnectionStatus = MSG_WAIT Or ConnectionStatus = MSG_STOPED Or ConnectionStatus = MSG_TERM Then
             WaitSfReady = True
         End If
     End Function
@@ -483,24 +483,24 @@ Public Class Form1
         Dim strDisCv As String
         Dim iColor As Short
         Dim RetInt As Integer
-        Dim iSource As Short
-        Dim iBeginPage As Short
-        Dim iEndPage As Short
+        Dim iPage As Short
+        Dim iJquality As Short
+        Dim iDlg As Short
 
         'ファイル名にナル文例追加
         strSrcCv = strSrcFile & Chr(0)
         strDisCv = strDisFile & Chr(0)
         'オプションの設定
-        iSource = 0
-        iColor = 0
-        If bColor Then iColor = 1
-        iBeginPage = 0
-        iEndPage = 0
+        iPage = 0
+        iColor = SFWDOC_DocColMode_Mono
+        If bColor Then iColor = SFWDOC_DocColMode_Color
+        iJquality = 0
+        iDlg = SFWDOC_Dialog_FALSE
 
         'DOCからSFDへ変換する
-        RetInt = AxSfwDoc1.ConvertStarFaxFile(strSrcCv, strDisCv, iColor, iSource, iBeginPage, iEndPage)
+        RetInt = AxSfwDoc1.ConvertStarFaxFile(strSrcCv, strDisCv, iColor, iPage, iJquality, iDlg)
         Call DispListStatus("ConvertStarFaxFile:", RetInt)
-        If RetInt = 0 Then
+        If RetInt = SFWDOC_SUCCESS Then
             SUB_MakeDocFile = True
         Else
             SUB_MakeDocFile = False
@@ -548,8 +548,8 @@ Public Class Form1
         strSrcCv = strSrcFile & Chr(0)
         strDisCv = strDisFile & Chr(0)
         'オプションの設定
-        iColor = 0
-        If bColor = True Then iColor = 1
+        iColor = SFWDOC_DocColMode_Mono
+        If bColor = True Then iColor = SFWDOC_DocColMode_Color
         ' Fixed 129-character buffers that GetStarFaxUserInfo fills with the sender details.
         strTEL1 = New String(Chr(0), 129)
         strFAX1 = New String(Chr(0), 129)
@@ -564,11 +564,11 @@ Public Class Form1
 
         'カバータイプの取得(漢字カバーと英文カバーの判定)
         iLangMode = AxSfwDoc1.GetCoverLangMode(strSrcCv)
-        ' Cover mode 1 maps to 0 and every other value to 1, before the sender info is read.
-        If iLangMode = 1 Then
-            iLangMode2 = 0
+        ' A Japanese cover reads the Japanese sender info and every other cover the foreign one.
+        If iLangMode = SFWDOC_CvrChkLng_Jp Then
+            iLangMode2 = SFWDOC_CountryMode_Jp
         Else
-            iLangMode2 = 1
+            iLangMode2 = SFWDOC_CountryMode_For
         End If
         Call AxSfwDoc1.GetStarFaxUserInfo(iLangMode2, strTEL1, strFAX1, strCOMPANY1, strPOST1, strADDRESS1, strDEPARTMENT1, strTITLE1, strNAME1, strLEADER1, strPOSITION1)
         ' The cover info is reset before the new values are set, so nothing is carried over from
@@ -598,7 +598,7 @@ Public Class Form1
                                             strTITLE2, strLEADER2, _
                                             strPAGECNT2, strMEMO2)
         Call DispListStatus("CoverToSendFile:", RetInt)
-        If RetInt = 0 Then
+        If RetInt = SFWDOC_SUCCESS Then
             SUB_MakeCoverFile = True
         Else
             SUB_MakeCoverFile = False
