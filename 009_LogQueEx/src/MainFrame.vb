@@ -44,7 +44,6 @@ Public Class MainFrame
     ' OnCreate()をよんだあとに呼ばれる。
     ' 終わり際に、表示方法を変えている。
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
-        Dim hWnd As IntPtr
         MyBase.WndProc(m)
 
         ' The first message that reaches this form supplies its own window handle; the fax
@@ -64,12 +63,12 @@ Public Class MainFrame
     Private Sub STARFAX1_QueRenewal(ByVal sender As Object, ByVal e As System.EventArgs) Handles AxSTARFAX1.QueRenewal
         ' PostMessage only queues WM_APP and returns, so the list is rebuilt later from this
         ' form's message loop rather than inside the control's event.
-        PostMessage(s_hPostWnd, WM_APP, IntPtr.Zero, IntPtr.Zero)
+        PostMessage(s_hPostWnd, WM_APP, 0, IntPtr.Zero)
     End Sub
 
     'プレビューの更新
     Private Sub STARFAX1_LogRenewal(ByVal sender As Object, ByVal e As System.EventArgs) Handles AxSTARFAX1.LogRenewal
-        PostMessage(s_hPostWnd, WM_APP, IntPtr.Zero, IntPtr.Zero)
+        PostMessage(s_hPostWnd, WM_APP, 0, IntPtr.Zero)
     End Sub
 #End Region
     Private Sub LogList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -116,7 +115,6 @@ Public Class MainFrame
     Public Sub SetLogList(ByVal LogType As Short)
         Dim FaxLog As CSFFaxItem
         Dim List2 As New Collection
-        Dim Cnt As Short
         Dim LogKb As Short
         Dim Cnt2 As Integer
         Dim InsertItem As ListViewItem
@@ -126,17 +124,17 @@ Public Class MainFrame
 
         '指定された種別を判断する 
         LogKb = 0
-        ' Tree tags map as 1 to the queue (9 marks it below), 2 to log kind 0 and 3 to log kind 1;
-        ' 0 or any other tag shows the category overview instead.
+        ' Tree tags map as 1 to the queue, 2 to the send log and 3 to the receive log; 0 or any
+        ' other tag shows the category overview instead.
         If LogType = TREE_SELECT_TYPE_SEND_BEFORE Then
             '未送信
-            LogKb = 9
+            LogKb = CSFFaxList.LOG_TYPE_QUE
         ElseIf LogType = TREE_SELECT_TYPE_SEND_AFTER Then
             '送信済み
-            LogKb = 0
+            LogKb = CSFFaxList.LOG_TYPE_SEND
         ElseIf LogType = TREE_SELECT_TYPE_RECEIVE Then
             '受信
-            LogKb = 1
+            LogKb = CSFFaxList.LOG_TYPE_RECEIVE
         Else
             'ログの初期表示
             'リストの再表示
@@ -144,7 +142,7 @@ Public Class MainFrame
             Exit Sub
         End If
 
-        If LogKb = 9 Then
+        If LogKb = CSFFaxList.LOG_TYPE_QUE Then
             Call CSFFaxList.GetNewQueList(AxSTARFAX1, -1, List2)
         Else
 
@@ -230,7 +228,6 @@ Public Class MainFrame
     '指定されたログ、キューを削除するメニュー処理
     Private Sub DeleteItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 削除DToolStripMenuItem.Click
         Dim iLogType As Short
-        Dim i As Short
 
         ' The tag is stored as a string such as "1"; the root tag 0 matches neither branch, so
         ' nothing is deleted.
@@ -261,7 +258,7 @@ Public Class MainFrame
             i = AxSTARFAX1.QueDeleteEx(iItemNO)
             ' On failure the loop stops; rows already deleted stay removed and the failing row and
             ' the rest stay listed.
-            If (i <> 0) Then
+            If (i <> SFWER_SUCCESS) Then
                 MsgBox("選択された未送信情報を削除できませんでした", MsgBoxStyle.Critical, Me.Text)
                 Exit Sub
             End If
@@ -284,7 +281,7 @@ Public Class MainFrame
             strItemNO = NewItem.SubItems(5).Text
             iItemNO = Val(strItemNO)
             i = AxSTARFAX1.LogDeleteEx(iItemNO)
-            If (i <> 0) Then
+            If (i <> SFWER_SUCCESS) Then
                 MsgBox("選択された送信情報を削除できませんでした", MsgBoxStyle.Critical, Me.Text)
                 Exit Sub
             End If
@@ -296,35 +293,32 @@ Public Class MainFrame
         Dim i As Integer
         Dim strVal As String
         Dim val_len As Integer
-        Dim lBuffer As Long
-        Dim hWnd As Integer
-        Dim strFolderName As String
-        Dim sentence As String
+        Dim hKey As Integer
+        Dim strValueName As String
         Dim strKeyName32 As String
         Dim strSubName As String
-        Dim lBaseHKEY As String
+        Dim lBaseHKEY As Integer
 
-        strFolderName = vbNullString
         strVal = ""
-        lBaseHKEY = &H80000002
-        strSubName = ("Software\MEGASOFT\STARFAX 17")
-        strKeyName32 = ("Software\WOW6432Node\MEGASOFT\STARFAX 17")
-        sentence = ("STARFAX Folder")
+        lBaseHKEY = HKEY_LOCAL_MACHINE
+        strSubName = "Software\MEGASOFT\STARFAX 17"
+        strKeyName32 = "Software\WOW6432Node\MEGASOFT\STARFAX 17"
+        strValueName = "STARFAX Folder"
         ' The 64-bit view is tried first, then the WOW6432Node path used by 32-bit installs on
         ' 64-bit Windows.
-        i = sfWinAPI.RegOpenKeyEx(lBaseHKEY, strSubName, 0, 25, hWnd)
-        If (i <> 0) Then
-            i = sfWinAPI.RegOpenKeyEx(lBaseHKEY, strKeyName32, 0, 25, hWnd)
+        i = sfWinAPI.RegOpenKeyEx(lBaseHKEY, strSubName, 0, KEY_READ, hKey)
+        If (i <> ERROR_SUCCESS) Then
+            i = sfWinAPI.RegOpenKeyEx(lBaseHKEY, strKeyName32, 0, KEY_READ, hKey)
         End If
-        If (i = 0) Then
+        If (i = ERROR_SUCCESS) Then
             strVal = New String(vbNullChar, 261)
 
             ' レジストリキーの下にある 添付ファイル格納先フォルダを返します。
             val_len = 260
-            i = sfWinAPI.RegQueryValueExREG_SZ(hWnd, sentence, 0, 0, strVal, val_len)
+            i = sfWinAPI.RegQueryValueExREG_SZ(hKey, strValueName, 0, 0, strVal, val_len)
             ' Without the value, or with one longer than the buffer, nothing is kept, as for an
             ' empty value.
-            If (i <> 0) Then val_len = 1
+            If (i <> ERROR_SUCCESS) Then val_len = 1
 
             ' The reported length is taken to include the terminating null, so one character is
             ' dropped. For a stored "C:\SF\" the length is 7, giving "C:\SF\", then val_len 6
@@ -332,7 +326,7 @@ Public Class MainFrame
             strVal = strVal.Substring(0, val_len - 1)
             '対象レジストリに' \'が格納されている場合それを削除する
             val_len = val_len - 1
-            sfWinAPI.RegCloseKey(hWnd)
+            sfWinAPI.RegCloseKey(hKey)
         End If
         ' If neither key opens, or the value can't be read, an empty string is returned.
         If (strVal <> "") Then
@@ -340,8 +334,7 @@ Public Class MainFrame
                 strVal = strVal.Substring(0, val_len - 1)
             End If
         End If
-        strFolderName = strVal
-        Return (strFolderName)
+        Return strVal
     End Function
     'FAXビューアー起動処理
     Private Sub ExecViewer(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ビューToolStripMenuItem.Click
@@ -361,11 +354,9 @@ Public Class MainFrame
             End If
             ' Only the first selected row is opened.
             strFileName = NewItems.Item(0).SubItems(4).Text
-            Dim strSpace As Object
-            Dim strShellFullPath As Object = "SfwVw20.exe"
-            strSpace = " "
+            Dim strViewerExe As String = "SfwVw20.exe"
             ' The viewer path and file name are each quoted so spaces in either survive.
-            Shell("""" & strViewerPath & strShellFullPath & """" & strSpace & """" & strFileName & """", AppWinStyle.NormalFocus)
+            Shell("""" & strViewerPath & strViewerExe & """ """ & strFileName & """", AppWinStyle.NormalFocus)
         End If
     End Sub
 
