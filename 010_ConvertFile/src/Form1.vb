@@ -40,7 +40,6 @@ Public Class Form1
 		Dim JpegRate As Integer, FileMode As Integer, SizeType As Integer, FitType As Integer, RotateType As Integer
 		Dim W As Long, H As Long
 		Dim ResoX As Long, ResoY As Long, DlgType As Integer
-        Dim bDlg As Boolean = True
 
 		LabelRet.Text = ""
 		If FileIn1.Text = "" Then
@@ -191,7 +190,7 @@ Public Class Form1
 		Select Case CheckDlg.Checked
 			Case False
 				DlgType = 0
-			Case bDlg
+			Case True
 				DlgType = 1
 		End Select
 
