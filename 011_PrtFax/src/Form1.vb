@@ -167,23 +167,22 @@ Public Class Form1
         sValue = ""
         strpath1 = "Software\MEGASOFT\STARFAX 17"
         strpath2 = "Software\WOW6432Node\MEGASOFT\STARFAX 17"
-        Dim sK As String = "STARFAX Folder"
-        Dim HKEY_LOCALMACHINE As Integer = &H80000002
+        Dim strValueName As String = "STARFAX Folder"
         ' Tries the native key first, then the WOW6432Node copy where 32-bit software registers on
         ' 64-bit Windows.
-        lRV = RegOpenKeyEx(HKEY_LOCALMACHINE, strpath1, 0, 25, hKey)
-        If lRV <> 0 Then
-            lRV = RegOpenKeyEx(HKEY_LOCALMACHINE, strpath2, 0, 25, hKey)
+        lRV = RegOpenKeyEx(HKEY_LOCAL_MACHINE, strpath1, 0, KEY_READ, hKey)
+        If lRV <> ERROR_SUCCESS Then
+            lRV = RegOpenKeyEx(HKEY_LOCAL_MACHINE, strpath2, 0, KEY_READ, hKey)
         End If
 
-        If (lRV = 0) Then
+        If (lRV = ERROR_SUCCESS) Then
             sValue = New String(Chr(0), 261)
             ' Assumes lValue comes back as the stored length including the terminating null: 6 for
             ' a 5-character path keeps 5 characters.
             lValue = Len(sValue) - 1
-            lRV = RegQueryValueExREG_SZ(hKey, sK, 0, 0, sValue, lValue)
+            lRV = RegQueryValueExREG_SZ(hKey, strValueName, 0, 0, sValue, lValue)
             ' Without the value, or with one longer than the buffer, nothing is kept.
-            If lRV <> 0 Then lValue = 1
+            If lRV <> ERROR_SUCCESS Then lValue = 1
             sValue = sValue.Substring(0, lValue - 1)
             lValue = lValue - 1
             RegCloseKey(hKey)

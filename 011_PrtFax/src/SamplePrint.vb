@@ -183,9 +183,9 @@ Module SamplePrint
     Public Function PRN_GetSFCSPrinterDc() As Integer
         Dim ret As Integer
 
-        Dim Printer1 As String, szDevice As String
-        Printer1 = "" : szDevice = SFCSPRT_PRINTERNAME
-        ret = CreateDC(Printer1, szDevice, 0, IntPtr.Zero)
+        Dim szDriver As String, szDevice As String
+        szDriver = "" : szDevice = SFCSPRT_PRINTERNAME
+        ret = CreateDC(szDriver, szDevice, 0, IntPtr.Zero)
         PRN_GetSFCSPrinterDc = ret
     End Function
 
@@ -208,12 +208,11 @@ Module SamplePrint
         Dim doc As DOCINFO
         Dim hFont, hFontOld As Integer
         Dim XHFont As Integer, hFontA1 As Integer, hFontA2 As Integer
-        Dim st As Integer, st2 As Integer
+        Dim st As Integer, hPenOld As Integer
         Dim hPen As Integer, hPen2 As Integer
 
         Dim rcDateTime As RECT, rcTitle As RECT, rcBody1 As RECT, rcBody2 As RECT
         Dim strDateTime As String
-        Dim intpri As Integer
 
         hdc = PRN_GetSFCSPrinterDc()
         ' No job has started yet, so there is nothing to clean up.
@@ -231,8 +230,7 @@ Module SamplePrint
 
         If StartDoc(hdc, doc) <= 0 Then
             ' StartDoc failed, so only the DC needs releasing because no GDI objects exist yet.
-            intpri = hdc
-            PRN_DelSFCSPrinterDc(intpri)
+            PRN_DelSFCSPrinterDc(hdc)
             Exit Sub
         End If
 
@@ -240,23 +238,21 @@ Module SamplePrint
         If StartPage(hdc) <= 0 Then
             'handle error...
             AbortDoc(hdc)
-            intpri = hdc
 
-            PRN_DelSFCSPrinterDc(intpri)
+            PRN_DelSFCSPrinterDc(hdc)
             Exit Sub
         End If
 
         ' Create font
-        XHFont = CreateFont(-24, 0, 0, 0, 600, 0, 0, 0, 128, 0, 0, 2, 17, "ＭＳ ゴシック")
+        XHFont = CreateFont(-24, 0, 0, 0, FW_SEMIBOLD, 0, 0, 0, SHIFTJIS_CHARSET, 0, 0, PROOF_QUALITY, FIXED_PITCH Or FF_ROMAN, "ＭＳ ゴシック")
         ' Create font
-        hFontA1 = CreateFont(-72, 0, 0, 0, 700, 0, 0, 0, 128, 0, 0, 2, 17, "ＭＳ ゴシック")
+        hFontA1 = CreateFont(-72, 0, 0, 0, FW_BOLD, 0, 0, 0, SHIFTJIS_CHARSET, 0, 0, PROOF_QUALITY, FIXED_PITCH Or FF_ROMAN, "ＭＳ ゴシック")
         ' Fonts are created only after the page has started, so the early exits above have nothing
         ' to delete. Negative heights request character height in device units: 72, 48, 36 and 24
-        ' for the heading, title, body and date. The arguments 128, 2 and 17 are SHIFTJIS_CHARSET,
-        ' PROOF_QUALITY and FIXED_PITCH Or FF_ROMAN (1 + 16).
-        hFontA2 = CreateFont(-48, 0, 0, 0, 600, 0, 0, 0, 128, 0, 0, 2, 17, "ＭＳ ゴシック")
-        ' A weight of 0 lets the font mapper choose the default weight.
-        hFont = CreateFont(-36, 0, 0, 0, 0, 0, 0, 0, 128, 0, 0, 2, 17, "ＭＳ ゴシック")
+        ' for the heading, title, body and date.
+        hFontA2 = CreateFont(-48, 0, 0, 0, FW_SEMIBOLD, 0, 0, 0, SHIFTJIS_CHARSET, 0, 0, PROOF_QUALITY, FIXED_PITCH Or FF_ROMAN, "ＭＳ ゴシック")
+        ' FW_DONTCARE lets the font mapper choose the default weight.
+        hFont = CreateFont(-36, 0, 0, 0, FW_DONTCARE, 0, 0, 0, SHIFTJIS_CHARSET, 0, 0, PROOF_QUALITY, FIXED_PITCH Or FF_ROMAN, "ＭＳ ゴシック")
 
         ' Widths are in device units: 8 for the heading rules and 4 for the body frame.
         hPen = CreatePen(PS_SOLID, 2 * 4, RGB(0, 0, 0))
@@ -299,9 +295,9 @@ Module SamplePrint
         ' together with DT_SINGLELINE.
         DrawText(hdc, "ＦＡＸ原稿", 10, rcBody2, DT_CENTER Or DT_VCENTER Or DT_WORDBREAK Or DT_SINGLELINE Or DT_NOPREFIX)
 
-        ' st2 keeps the DC's original pen and must not be overwritten, while st is reused for
+        ' hPenOld keeps the DC's original pen and must not be overwritten, while st is reused for
         ' discarded return values.
-        st2 = SelectObject(hdc, hPen)
+        hPenOld = SelectObject(hdc, hPen)
         ' Rules along the top and bottom edges of the heading band frame the heading text.
         Call MoveToEx(hdc, rcBody2.Left_Renamed, rcBody2.Top, 0)
         Call LineTo(hdc, rcBody2.Right_Renamed, rcBody2.Top)
@@ -340,7 +336,7 @@ Module SamplePrint
         st = DeleteObject(hFont)
 
         ' Pen
-        st = SelectObject(hdc, st2)
+        st = SelectObject(hdc, hPenOld)
         ' The original pen was restored on the line above, so neither created pen is still
         ' selected.
         st = DeleteObject(hPen)
@@ -354,8 +350,7 @@ Module SamplePrint
         EndDoc(hdc)
 
         ' The DC is deleted only after EndDoc has closed the job.
-        intpri = hdc
-        PRN_DelSFCSPrinterDc(intpri)
+        PRN_DelSFCSPrinterDc(hdc)
     End Sub
 
 End Module
