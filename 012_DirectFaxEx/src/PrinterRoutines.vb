@@ -145,7 +145,6 @@ Module PrinterRoutines
 		Dim strShutUpDamn As String
 
 		Dim phkResult As Integer
-		Dim hKey As String
 		Dim lpSubKey As String
 
 		strRet = ""
@@ -164,11 +163,10 @@ Module PrinterRoutines
 					If lResult2 > 0 Then strRet = strPrName & "," & strDeviceName
 
 				Case PlatformID.Win32NT
-					hKey = CStr(HKEY_CURRENT_USER)
 					lpSubKey = "Software\Microsoft\Windows NT\CurrentVersion\Devices"
 					' On NT the printer list is read from the per-user registry key, not from the
 					' profile file.
-					lResult2 = RegOpenKeyEx(hKey, lpSubKey, 0, KEY_READ, phkResult)
+					lResult2 = RegOpenKeyEx(HKEY_CURRENT_USER, lpSubKey, 0, KEY_READ, phkResult)
 					If lResult2 = ERROR_SUCCESS Then
 						' 250 matches the buffer length. On return lDummy counts the terminating
 						' null, so a 14-character value gives lDummy = 15, and Left keeps 14.
@@ -211,7 +209,7 @@ Module PrinterRoutines
 					lResult2 = SendMessageTimeout_WINDOWS(HWND_BROADCAST, WM_WININICHANGE, 0, strShutUpDamn, SMTO_NORMAL, 1000, 0)
 				Case PlatformID.Win32NT
 					' The NT form sends 0 as lParam, so no section name is passed.
-					lResult2 = SendMessageTimeout_NT(HWND_BROADCAST, WM_WININICHANGE, 0, 0, 0, 1000, 0)
+					lResult2 = SendMessageTimeout_NT(HWND_BROADCAST, WM_WININICHANGE, 0, 0, SMTO_NORMAL, 1000, 0)
 			End Select
 			PRN_iChangeCurrentPrinter = 0
 		Else

@@ -40,8 +40,8 @@ Module SubModule
         Dim sSubType As Short
         Dim nCnt As Short
         Dim iRet As Short
-        Dim UseType As Short
-        Dim DirOrRead As Short
+        Dim iJpegQuality As Short
+        Dim iColorMode As Short
         Dim R_strListItem As Object
         Dim ExFlg As Boolean
         Dim lRet As Integer
@@ -53,11 +53,11 @@ Module SubModule
 
         'カラーモード
         If FormMain.CheckColor.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-            DirOrRead = 0
-            UseType = 0
+            iColorMode = SFWDOC_DocColMode_Mono
+            iJpegQuality = 0
         Else
-            DirOrRead = 1
-            UseType = 50
+            iColorMode = SFWDOC_DocColMode_Color
+            iJpegQuality = 50
         End If
 
         ' Drive type 3 is a fixed disk in GetDriveType, so the first local hard drive is used.
@@ -73,7 +73,7 @@ Module SubModule
                 iRet = FormMain.AxSfwDoc1.GetFileType(strListItem, sSubType)
                 'テンプレートファイル以外の特定の実体ファイルを対象に関連アプリケーションを
                 'ShellExecuteで起動して、AccessDA APIを使ってTiff作成する
-                If iRet = 0 Or iRet = 8 Then
+                If iRet = SFWDOC_FileType_NONE Or iRet = SFWDOC_FileType_TXT Then
                     ' Str puts a leading space before positive numbers, so Trim is needed. For
                     ' example, 0 gives strTempPath & "0.$$$".
                     strWork = strTempPath & Trim(Str(nCnt)) & ".$$$"
@@ -93,7 +93,7 @@ Module SubModule
                 iRet = FormMain.AxSfwDoc1.GetFileType(strWork, sSubType)
                 ' Only files the control recognises are queued. The merge runs only when at least
                 ' one file was queued.
-                If iRet <> 0 Then
+                If iRet <> SFWDOC_FileType_NONE Then
 
                     FormMain.AxSfwDoc1.AddCombineStarFaxList(strWork)
 
@@ -103,7 +103,7 @@ Module SubModule
             Next R_strListItem
 
             If ExFlg Then
-                lRet = FormMain.AxSfwDoc1.CombineStarFaxFile(strSfp, DirOrRead, UseType, 1)
+                lRet = FormMain.AxSfwDoc1.CombineStarFaxFile(strSfp, iColorMode, iJpegQuality, SFWDOC_Dialog_TRUE)
             End If
 
         Else
@@ -245,12 +245,11 @@ Module SubModule
     End Function
 
     Function SUB_iAddListSendFileItems(ByVal strName As String) As Short
-        ' CheckState.Checked converts to True here.
-        FormMain.CommandAllRemove.Enabled = System.Windows.Forms.CheckState.Checked
+        FormMain.CommandAllRemove.Enabled = True
         FormMain.ListSendFile.Items.Add(strName)
         ' Sending stays disabled until a fax number has been entered.
         If FormMain.ComboFaxNo.Text <> "" Then
-            FormMain.CommandSend.Enabled = System.Windows.Forms.CheckState.Checked
+            FormMain.CommandSend.Enabled = True
         End If
 
         SUB_iAddListSendFileItems = FormMain.ListSendFile.Items.Count()
