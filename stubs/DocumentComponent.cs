@@ -26,7 +26,7 @@ namespace StandIns
         readonly List<string> starFaxList = new List<string>();
         string[] coverUser = new string[0];
 
-        static string N(string text)
+        static string Native(string text)
         {
             return DocumentImages.Name(text);
         }
@@ -34,7 +34,7 @@ namespace StandIns
         /// <summary>The pages of a file, or one page of it (page > 0): 0, or the missing-file, unreadable or bad-page code.</summary>
         static int Open(string file, int page, int badFile, int openFile, int badPage, out List<Bitmap> pages)
         {
-            file = N(file);
+            file = Native(file);
             pages = file == "" || !File.Exists(file) ? null : DocumentImages.Load(file);
             if (pages == null) return file == "" || !File.Exists(file) ? badFile : openFile;
             if (page >= 0 && page <= pages.Count)
@@ -55,7 +55,7 @@ namespace StandIns
         {
             try
             {
-                return DocumentImages.Write(pages, N(file), 2, 5, mode == 1 ? 5 : 1, 0) ? 0 : writeError;
+                return DocumentImages.Write(pages, Native(file), 2, 5, mode == 1 ? 5 : 1, 0) ? 0 : writeError;
             }
             finally
             {
@@ -83,12 +83,12 @@ namespace StandIns
 
         public short GetFileType(string FileName, ref short TiffComp)
         {
-            return DocumentImages.FileType(N(FileName), ref TiffComp);
+            return DocumentImages.FileType(Native(FileName), ref TiffComp);
         }
 
         public short GetFilePageCnt(string FileName)
         {
-            List<Bitmap> pages = DocumentImages.Load(N(FileName));
+            List<Bitmap> pages = DocumentImages.Load(Native(FileName));
             DocumentImages.Dispose(pages);
             return (short)(pages == null ? 0 : pages.Count);
         }
@@ -134,7 +134,7 @@ namespace StandIns
 
         public int AddCombineStarFaxList(string AddFileName)
         {
-            string file = N(AddFileName);
+            string file = Native(AddFileName);
             if (!File.Exists(file)) return 30;
             starFaxList.Add(file);
             return 0;
@@ -171,11 +171,11 @@ namespace StandIns
         /// <summary>Writes a link file: its header line, then the full names of the cover and the document.</summary>
         public int MakeStarFaxLnkFile(string CoverName, string DocName, string LnkFileName)
         {
-            string cover = N(CoverName), doc = N(DocName);
+            string cover = Native(CoverName), doc = Native(DocName);
             if (!File.Exists(cover) || !File.Exists(doc)) return 50;
             try
             {
-                File.WriteAllLines(N(LnkFileName), new[] { DocumentImages.LinkHeader, Path.GetFullPath(cover), Path.GetFullPath(doc) });
+                File.WriteAllLines(Native(LnkFileName), new[] { DocumentImages.LinkHeader, Path.GetFullPath(cover), Path.GetFullPath(doc) });
                 return 0;
             }
             catch (Exception)
@@ -188,7 +188,7 @@ namespace StandIns
         {
             List<Bitmap> pages;
             int result = Open(ExiFileName, Page, 61, 62, 60, out pages);
-            return result != 0 ? result : DocumentImages.Convert(pages, N(NewFileName), Type, TiffComp, Color, Jquality, SaveMode, Paper, FitPage, Rotate, Width, Height, ResoX, ResoY);
+            return result != 0 ? result : DocumentImages.Convert(pages, Native(NewFileName), Type, TiffComp, Color, Jquality, SaveMode, Paper, FitPage, Rotate, Width, Height, ResoX, ResoY);
         }
 
         public void ResetCombineList()
@@ -220,7 +220,7 @@ namespace StandIns
         {
             List<Bitmap> pages;
             if (Source() == null || Open(Source(), 1, 1, 1, 1, out pages) != 0) return 104;
-            int result = DocumentImages.Convert(pages, N(SaveFileName), Type, TiffComp, Color, Jquality, SaveMode, Paper, 0, 0, 0, 0, ResoX, ResoY);
+            int result = DocumentImages.Convert(pages, Native(SaveFileName), Type, TiffComp, Color, Jquality, SaveMode, Paper, 0, 0, 0, 0, ResoX, ResoY);
             return result == 0 ? 0 : result == 64 ? 105 : 103;
         }
 
@@ -233,9 +233,9 @@ namespace StandIns
                 int equals = line.IndexOf('=');
                 if (equals > 0) settings[line.Substring(0, equals).Trim()] = line.Substring(equals + 1).Trim();
             }
-            string[] v = UserKeys.Select(k => settings.ContainsKey(k + "@" + Mode) ? settings[k + "@" + Mode] : settings.ContainsKey(k) ? settings[k] : "").ToArray();
-            Country = v[0]; Area = v[1]; Company = v[2]; Section = v[3]; Post = v[4];
-            Name = v[5]; ID = v[6]; FaxNumber = v[7]; Zip = v[8]; Address = v[9];
+            string[] values = UserKeys.Select(k => settings.ContainsKey(k + "@" + Mode) ? settings[k + "@" + Mode] : settings.ContainsKey(k) ? settings[k] : "").ToArray();
+            Country = values[0]; Area = values[1]; Company = values[2]; Section = values[3]; Post = values[4];
+            Name = values[5]; ID = values[6]; FaxNumber = values[7]; Zip = values[8]; Address = values[9];
             return 0;
         }
 

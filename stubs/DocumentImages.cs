@@ -47,23 +47,23 @@ namespace StandIns
         {
             try
             {
-                byte[] h = File.ReadAllBytes(name);
-                string a = Encoding.ASCII.GetString(h, 0, Math.Min(8, h.Length));
-                if (a.StartsWith("BM")) return 1;
-                if (a.StartsWith("II*\0") || a.StartsWith("MM\0*"))
+                byte[] bytes = File.ReadAllBytes(name);
+                string head = Encoding.ASCII.GetString(bytes, 0, Math.Min(8, bytes.Length));
+                if (head.StartsWith("BM")) return 1;
+                if (head.StartsWith("II*\0") || head.StartsWith("MM\0*"))
                 {
-                    Func<int, int, int> at = (o, n) => Enumerable.Range(0, n).Sum(k => h[o + k] << 8 * (h[0] == 'M' ? n - 1 - k : k));
+                    Func<int, int, int> at = (o, n) => Enumerable.Range(0, n).Sum(k => bytes[o + k] << 8 * (bytes[0] == 'M' ? n - 1 - k : k));
                     int ifd = at(4, 4), entry = Enumerable.Range(0, at(ifd, 2)).Select(i => ifd + 2 + i * 12).FirstOrDefault(e => at(e, 2) == 259);
                     int v = entry > 0 ? at(entry + 8, 2) : 0;
                     comp = (short)(v == 1 ? 1 : v == 2 ? 2 : v == 3 ? 3 : v == 4 ? 7 : v == 32773 ? 5 : v == 6 || v == 7 ? 8 : 0);
                     return 2;
                 }
-                if (h[0] == 0x0A && h[2] == 1) return 3;
-                if (BitConverter.ToUInt32(h, 0) == 0x3ADE68B1) return 5;
-                if (a.StartsWith(LinkHeader)) return 6;
-                if (h[0] == 0xFF && h[1] == 0xD8 && h[2] == 0xFF) return 7;
-                if (a.StartsWith("%PDF")) return 9;
-                return (short)(h.Take(4096).All(c => c >= 32 || c == 9 || c == 10 || c == 12 || c == 13 || c == 26 || c == 27) ? 8 : 0);
+                if (bytes[0] == 0x0A && bytes[2] == 1) return 3;
+                if (BitConverter.ToUInt32(bytes, 0) == 0x3ADE68B1) return 5;
+                if (head.StartsWith(LinkHeader)) return 6;
+                if (bytes[0] == 0xFF && bytes[1] == 0xD8 && bytes[2] == 0xFF) return 7;
+                if (head.StartsWith("%PDF")) return 9;
+                return (short)(bytes.Take(4096).All(c => c >= 32 || c == 9 || c == 10 || c == 12 || c == 13 || c == 26 || c == 27) ? 8 : 0);
             }
             catch (Exception)
             {
